@@ -1,0 +1,53 @@
+Partial Class FBase
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents SelectRule As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSend As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstablish As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAllCheck As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCheckOff As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMakeMail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRsvMakeMail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReserve As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCancel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSendSetting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTool As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOther As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSigneture As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMdbFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMdbSet As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCsvConvert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegUser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegKey As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVersion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents InformationLabel As System.Windows.Forms.Label
+    Friend WithEvents SearchColumn As System.Windows.Forms.ComboBox
+    Friend WithEvents SearchKey As System.Windows.Forms.TextBox
+    Friend WithEvents SearchButton As System.Windows.Forms.Button
+    Friend WithEvents ShowAllButton As System.Windows.Forms.Button
+    Friend WithEvents mnuLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLogView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLogCsvExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLogDel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLogClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSearchCheck As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class FConnectRule
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents wCol5 As ComboBox
+    Friend WithEvents wJoin4 As ComboBox
+    Friend WithEvents wKey4 As TextBox
+    Friend WithEvents wCol4 As ComboBox
+    Friend WithEvents wJoin3 As ComboBox
+    Friend WithEvents wKey3 As TextBox
+    Friend WithEvents wCol3 As ComboBox
+    Friend WithEvents wJoin2 As ComboBox
+    Friend WithEvents Label_wString As Label
+    Friend WithEvents wString As RichTextBox
+    Public WithEvents Panel2 As Panel
+    Public WithEvents wOption2 As RadioButton
+    Public WithEvents wOption3 As RadioButton
+    Friend WithEvents wOption1 As RadioButton
+    Public WithEvents wFlag As TextBox
+    Friend WithEvents SenderChange As CheckBox
+    Friend WithEvents SmtpOmit As CheckBox
+    Public WithEvents Label_SenderName As Label
+    Public WithEvents SenderName As ComboBox
+    Public WithEvents Label_SenderEmail As Label
+    Public WithEvents SenderEmail As ComboBox
+    Friend WithEvents TrackBar1 As TrackBar
+    Friend WithEvents TestButton As Button
+    Friend WithEvents defTable As RichTextBox
+    Public WithEvents Label_CCName As Label
+    Public WithEvents CCName As ComboBox
+    Public WithEvents Label_CCEmail As Label
+    Public WithEvents CCEmail As ComboBox
+    Friend WithEvents CcUse As CheckBox
+    Friend WithEvents CheckBox19 As CheckBox
+    Friend WithEvents CheckBox18 As CheckBox
+    Friend WithEvents CheckBox17 As CheckBox
+    Friend WithEvents CheckBox16 As CheckBox
+    Friend WithEvents CheckBox15 As CheckBox
+    Friend WithEvents CheckBox14 As CheckBox
+    Friend WithEvents CheckBox13 As CheckBox
+    Friend WithEvents CheckBox12 As CheckBox
+    Friend WithEvents CheckBox11 As CheckBox
+    Friend WithEvents CheckBox10 As CheckBox
+    Friend WithEvents CheckBox9 As CheckBox
+    Friend WithEvents CheckBox8 As CheckBox
+    Friend WithEvents CheckBox7 As CheckBox
+    Friend WithEvents CheckBox6 As CheckBox
+    Friend WithEvents CheckBox5 As CheckBox
+    Friend WithEvents CheckBox4 As CheckBox
+    Friend WithEvents CheckBox3 As CheckBox
+    Friend WithEvents CheckBox2 As CheckBox
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents CheckBox0 As CheckBox
+    Friend WithEvents Label4 As Label
+    Public WithEvents Option18 As RadioButton
+End Class

@@ -1,0 +1,4 @@
+Partial Class DialogEmoji
+    Inherits System.Windows.Forms.Form
+
+End Class
