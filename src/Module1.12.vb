@@ -519,9 +519,9 @@ Partial Module Module1
             Dim attachFName As String
             attachFName = strAttachFile(iCnt)
 
-            Dim atfile As IO.FileInfo
+            Dim atfile As System.IO.FileInfo
 
-            atfile = New IO.FileInfo(attachFName)
+            atfile = New System.IO.FileInfo(attachFName)
 
             If atfile.Exists Then
                 ' Missing or empty files produce no section, and this method does not clear their
@@ -529,9 +529,9 @@ Partial Module Module1
                 If atfile.Length > 0 Then
 
                     'ファイルをストリームに読み込む
-                    Dim stBinFile As New IO.BinaryReader(atfile.OpenRead)
+                    Dim stBinFile As New System.IO.BinaryReader(atfile.OpenRead)
                     Dim fileData As Byte()
-                    Dim stBinFile2 As New IO.BinaryReader(atfile.OpenRead)
+                    Dim stBinFile2 As New System.IO.BinaryReader(atfile.OpenRead)
                     ' CType throws OverflowException for files over Integer.MaxValue bytes. No
                     ' handler here catches it.
                     fileData = stBinFile2.ReadBytes(CType(atfile.Length, Integer))
@@ -673,17 +673,17 @@ Partial Module Module1
                 Dim attachFName As String
                 attachFName = strAttachFile(iCnt)
 
-                Dim atfile As IO.FileInfo
+                Dim atfile As System.IO.FileInfo
 
-                atfile = New IO.FileInfo(attachFName)
+                atfile = New System.IO.FileInfo(attachFName)
 
                 If atfile.Exists Then
                     If atfile.Length > 0 Then
 
                         'ファイルをストリームに読み込む
-                        Dim stBinFile As New IO.BinaryReader(atfile.OpenRead)
+                        Dim stBinFile As New System.IO.BinaryReader(atfile.OpenRead)
                         Dim fileData As Byte()
-                        Dim stBinFile2 As New IO.BinaryReader(atfile.OpenRead)
+                        Dim stBinFile2 As New System.IO.BinaryReader(atfile.OpenRead)
                         fileData = stBinFile2.ReadBytes(CType(atfile.Length, Integer))
                         Dim getFileData As String
 

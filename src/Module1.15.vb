@@ -211,16 +211,6 @@ Partial Module Module1
 		End Try
 	End Function
 
-	Public Structure reserveDataInfo
-		Public sendName As String
-		Public sendMailData As String
-		Public sendTime As DateTime
-		Public Return_Renamed As Short
-		Public reserveMode As Short
-		Public sendInterval As Short
-	End Structure
-
-
 	Public Function IsGoogleAuthProvider() As Boolean
 		' This is true only for exactly "1". Nothing compares greater-than and gives False.
 		Return "1".CompareTo(strOAuthProviderCode) = 0

@@ -6,7 +6,6 @@ Imports System.Data.Odbc
 
 Partial Module Module1
 
-    Public Const Email As Int16 = 3
 
     Function getMailText(ByRef tmpMailName As String) As Int16
 

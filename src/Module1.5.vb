@@ -519,7 +519,7 @@ Partial Module Module1
 
                 sslSender = New SslStream(_stream, False, AddressOf ValidateServerCertificate, Nothing)
                 sslSender.AuthenticateAsClient(strSMTPServerName)
-            Catch ex As AuthenticationException
+            Catch ex As System.Security.Authentication.AuthenticationException
                 If m = 0 Then
                     MessageBox.Show("接続に失敗しました。" & vbCr & ex.Message, _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
