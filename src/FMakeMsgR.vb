@@ -593,7 +593,7 @@ Partial Friend Class FMakeMsgR
     End Sub
     Private Sub mnuFileDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileDelete.Click
         Try
-            FInsert.Close()
+            FInsertR.Close()
         Catch ex As Exception
         End Try
         Dim selectedIndex As Integer

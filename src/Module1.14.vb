@@ -19,21 +19,14 @@ Partial Module Module1
 
         DB.Open()
 
-        SQLCommand = "DELETE FROM Signeture WHERE SignetureName=?"
-        DBCommand = New System.Data.OleDb.OleDbCommand(SQLCommand, DB)
-        DBCommand.Parameters.AddWithValue("?", If(targetSign, ""))
+        DBCommand = New System.Data.OleDb.OleDbCommand()
 
         Try
-
-            DBCommand.ExecuteNonQuery()
 
             DBCommand.Connection = DB
 
             SQLCommand = "SELECT MailType, MailCharacter, FixedSubject, FixedBody From ConnectRule WHERE NicName=?;"
             DBCommand.CommandText = SQLCommand
-            ' Parameters bind to "?" by position, not by name. The delete parameter must be
-            ' cleared before the account is bound.
-            DBCommand.Parameters.Clear()
             DBCommand.Parameters.AddWithValue("?", If(tmpAccount, ""))
             Dim DataReader As System.Data.OleDb.OleDbDataReader = DBCommand.ExecuteReader
 

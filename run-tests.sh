@@ -1,0 +1,16 @@
+#!/bin/bash
+# Installs what this Debian machine lacks, builds the program and its tests, and runs the tests
+# under Mono in a virtual display, with a fresh HOME (registry and per-user data folder).
+set -e -o pipefail
+cd "$(dirname "$0")"
+need=""
+for p in mono-complete xvfb xauth sqlite3 python3-aiosmtpd; do
+    dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
+done
+if [ -n "$need" ]; then
+    apt-get update -q && DEBIAN_FRONTEND=noninteractive apt-get install -y -q $need
+fi
+dotnet build tests/BitMailPRO9.Tests.vbproj -nologo -v q -clp:ErrorsOnly
+out=tests/bin/Debug/net48
+export HOME="$(mktemp -d)" MONO_IOMAP=all
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$out/xunit.console.exe" "$out/BitMailPRO9.Tests.dll" -noshadow -parallel none -nocolor

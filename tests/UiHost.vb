@@ -1,0 +1,61 @@
+Imports System.Threading
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's forms on one thread with a message loop, as the program does, and answers the
+''' message boxes and dialogs that a step opens: a message box is noted (its text) and answered with
+''' Reply; any other modal form is handed to OnDialog, which acts on it as a user would.
+''' </summary>
+Public Module UiHost
+    Private host As Control
+    Public Messages As New List(Of String)
+    Public Reply As DialogResult = DialogResult.OK
+    Public OnDialog As Action(Of Form)
+
+    Public Sub Run(action As Action)
+        If host Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            Dim t As New Thread(Sub()
+                                    host = New Control
+                                    host.CreateControl()
+                                    Dim tm As New System.Windows.Forms.Timer With {.Interval = 200}
+                                    AddHandler tm.Tick, AddressOf AnswerModals
+                                    tm.Start()
+                                    ready.Set()
+                                    Application.Run()
+                                End Sub)
+            t.SetApartmentState(ApartmentState.STA)
+            t.IsBackground = True
+            t.Start()
+            ready.WaitOne()
+        End If
+        Dim err As Exception = Nothing
+        host.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            err = ex
+                        End Try
+                    End Sub)
+        If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
+    End Sub
+
+    Private Sub AnswerModals(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))))
+                f.DialogResult = Reply
+            ElseIf OnDialog IsNot Nothing Then
+                OnDialog(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The last message box text that holds the given words.</summary>
+    Public Function Said(words As String) As Boolean
+        Return Messages.Any(Function(m) m.Contains(words))
+    End Function
+End Module
