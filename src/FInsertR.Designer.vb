@@ -30,6 +30,7 @@
         '
         'InsertList
         '
+        Me.InsertList.BackColor = System.Drawing.SystemColors.Window
         Me.InsertList.ItemHeight = 15
         Me.InsertList.Location = New System.Drawing.Point(9, 10)
         Me.InsertList.Name = "InsertList"

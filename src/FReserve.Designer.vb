@@ -169,9 +169,10 @@
         '
         'BodyType
         '
+        Me.BodyType.AutoSize = True
         Me.BodyType.Location = New System.Drawing.Point(320, 224)
         Me.BodyType.Name = "BodyType"
-        Me.BodyType.Size = New System.Drawing.Size(311, 15)
+        Me.BodyType.Size = New System.Drawing.Size(0, 15)
         Me.BodyType.TabIndex = 3
         '
         'GroupBox1

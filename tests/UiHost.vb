@@ -54,8 +54,26 @@ Public Module UiHost
         Next
     End Sub
 
-    ''' <summary>The last message box text that holds the given words.</summary>
+    ''' <summary>Whether a message box has shown the given words.</summary>
     Public Function Said(words As String) As Boolean
         Return Messages.Any(Function(m) m.Contains(words))
     End Function
+    ''' <summary>
+    ''' The main window as the program shows it: its default instance, started behind the licence terms,
+    ''' which are accepted as the terms dialog does.
+    ''' </summary>
+    Public Function MainWindow() As BitMailPRO9.FBase
+        Dim f As BitMailPRO9.FBase = Nothing
+        Run(Sub()
+                BitMailPRO9.ClassRegistry.setLicensingValue()
+                f = BitMailPRO9.My.MyProject.Forms.FBase
+                If Not f.Visible Then f.Show()
+            End Sub)
+        Return f
+    End Function
+
+    ''' <summary>Drops the main window, so that the next MainWindow starts the program again.</summary>
+    Public Sub CloseMainWindow()
+        Run(Sub() BitMailPRO9.My.MyProject.Forms.FBase = Nothing)
+    End Sub
 End Module

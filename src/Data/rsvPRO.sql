@@ -19,8 +19,8 @@ CREATE TABLE MailData (
 CREATE TABLE TimeTable (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
     rsvTime DATETIME,
-    rsvSetupName TEXT(255),
-    rsvMailName TEXT(255),
+    rsvSetupName TEXT(255) COLLATE NOCASE,
+    rsvMailName TEXT(255) COLLATE NOCASE,
     rsvState TEXT(50),
     rsvMode TEXT(50),
     rsvInterval LONG,
