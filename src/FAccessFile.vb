@@ -39,28 +39,28 @@ Friend Class FAccessFile
             chkCn.Open()
             'ID 
             chkSql = "ALTER TABLE " & SqlName(tblName) & " ADD ID Counter(1)"
-            ' Each ALTER raises an error if the column already exists. The Catch is then reached,
-            ' so none of the later columns are added and AccessDBNullUpdate is skipped.
+            ' Each ALTER raises an error if the column already exists. That error is passed over,
+            ' so the later columns are still added.
             chkcmd = New System.Data.OleDb.OleDbCommand(chkSql, chkCn)
-            chkcmd.ExecuteNonQuery()
+            Try : chkcmd.ExecuteNonQuery() : Catch : End Try
             chkcmd.Dispose()
 
             'SendCheck
             chkSql = "ALTER TABLE " & SqlName(tblName) & " ADD SendCheck BIT"
             chkcmd = New System.Data.OleDb.OleDbCommand(chkSql, chkCn)
-            chkcmd.ExecuteNonQuery()
+            Try : chkcmd.ExecuteNonQuery() : Catch : End Try
             chkcmd.Dispose()
 
             'CustomerName
             chkSql = "ALTER TABLE " & SqlName(tblName) & " ADD CustomerName TEXT(64)"
             chkcmd = New System.Data.OleDb.OleDbCommand(chkSql, chkCn)
-            chkcmd.ExecuteNonQuery()
+            Try : chkcmd.ExecuteNonQuery() : Catch : End Try
             chkcmd.Dispose()
 
             'MailAddress
             chkSql = "ALTER TABLE " & SqlName(tblName) & " ADD MailAddress TEXT(255)"
             chkcmd = New System.Data.OleDb.OleDbCommand(chkSql, chkCn)
-            chkcmd.ExecuteNonQuery()
+            Try : chkcmd.ExecuteNonQuery() : Catch : End Try
             chkcmd.Dispose()
 
             'Null値を許可へ変更

@@ -112,9 +112,9 @@ Partial Friend Class FBase
 
                     InformationLabel.Text = "検索条件一致数/レコード総数 ---> " & dataView.Count & " / " & dtSetDGV.Tables("SendList").Rows.Count
 
-                Case 1      '送信ログ
+                Case 1, 2      '送信ログ・接続ログ
 
-                    Col1DataType = dtSetLog.Tables("SendLog").Columns(ColIndex).DataType.ToString()
+                    Col1DataType = LogTable().Columns(ColIndex).DataType.ToString()
                     If Not SearchJoin.Text = "TO" Then
                         Select Case (Col1DataType)
                             Case "System.String"
@@ -127,7 +127,7 @@ Partial Friend Class FBase
                                 searchQuery = SearchColumn.Text & "=" & SearchKey.Text
                         End Select
                         If SearchJoin.Text = "AND" Or SearchJoin.Text = "OR" Then
-                            Col2DataType = dtSetLog.Tables("SendLog").Columns(ColIndex2).DataType.ToString()
+                            Col2DataType = LogTable().Columns(ColIndex2).DataType.ToString()
                             Select Case (Col2DataType)
                                 Case "System.String"
                                     searchQuery2 = SearchColumn2.Text & " Like " & "'*" & SearchKey2.Text & "*'"
@@ -161,9 +161,9 @@ Partial Friend Class FBase
                     End If
 
 
-                    dataView = New DataView(dtSetLog.Tables("SendLog"), SearchQueryAll, "", DataViewRowState.CurrentRows)
+                    dataView = New DataView(LogTable(), SearchQueryAll, "", DataViewRowState.CurrentRows)
                     DataGridView1.DataSource = dataView
-                    InformationLabel.Text = "検索条件一致数/送信ログ総数 ---> " & dataView.Count & " / " & dtSetLog.Tables("SendLog").Rows.Count
+                    InformationLabel.Text = "検索条件一致数/" & If(FBaseStateFlag = 2, "接続ログ", "送信ログ") & "総数 ---> " & dataView.Count & " / " & LogTable().Rows.Count
 
             End Select
 
@@ -230,16 +230,16 @@ Partial Friend Class FBase
                         Next Cnt
                     End If
 
-                Case 1
-                    dataView = New DataView(dtSetLog.Tables("SendLog"), "", "", DataViewRowState.CurrentRows)
+                Case 1, 2
+                    dataView = New DataView(LogTable(), "", "", DataViewRowState.CurrentRows)
                     DataGridView1.DataSource = dataView
-                    InformationLabel.Text = "送信ログ総数 ---> " & dtSetLog.Tables("SendLog").Rows.Count
+                    InformationLabel.Text = If(FBaseStateFlag = 2, "接続ログ", "送信ログ") & "総数 ---> " & LogTable().Rows.Count
                     SearchColumn.Items.Clear()
                     SearchColumn2.Items.Clear()
                     Dim Cnt As Short
-                    For Cnt = 0 To dtSetLog.Tables("SendLog").Columns.Count - 1
-                        SearchColumn.Items.Add(dtSetLog.Tables("SendLog").Columns(Cnt).ColumnName.ToString())
-                        SearchColumn2.Items.Add(dtSetLog.Tables("SendLog").Columns(Cnt).ColumnName.ToString())
+                    For Cnt = 0 To LogTable().Columns.Count - 1
+                        SearchColumn.Items.Add(LogTable().Columns(Cnt).ColumnName.ToString())
+                        SearchColumn2.Items.Add(LogTable().Columns(Cnt).ColumnName.ToString())
                     Next Cnt
             End Select
 

@@ -8,6 +8,7 @@ Partial Class FBase
     Private Sub FBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call getSelectRuleItem()
+        Call LogDeleteByRule()
 
         '試用開始の判定用（sendMail が参照する）
         Call ClassRegistry.getStateValue()

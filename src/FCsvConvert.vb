@@ -287,8 +287,7 @@ Friend Class FCsvConvert
 			End If
 		End Try
 		' This step is reached after the outer error message too, so the mapping dialog opens even
-		' when field setup failed.
-		Me.Close()
+		' when field setup failed. This form stays open under it, so that its Back returns here.
 		FCsvFldSet.ShowDialog()
 		
 	End Sub

@@ -75,7 +75,7 @@ Friend Class FCsvFldSet
 
             AccConn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & tAccFile & ";;Jet OLEDB:Engine Type=6;"
 
-            Dim AccDa As New OleDbDataAdapter("SELECT * FROM " & tAccTable, AccConn)
+            Dim AccDa As New OleDbDataAdapter("SELECT * FROM [" & tAccTable & "]", AccConn)
 
             ' Fill gives the DataTable the target's columns so NewRow can address them by name.
             ' The existing rows are loaded as Unchanged, so Update sends only the rows added
@@ -265,7 +265,7 @@ Friend Class FCsvFldSet
             CsvFlds(1).Enabled = False
         End If
         If dbLabels(2).Text = "フィールド無" Then dbLabels(2).Text = "名前"
-        If dbLabels(3).Text = "フィールド無" Then dbLabels(3).Text = "E-Mail"
+        If dbLabels(3).Text = "フィールド無" Then dbLabels(3).Text = "EMail"
 
         ' For columns 4 to 6 the marker blanks the label, which makes the import skip that column.
         ' The two OLE colours mark the disabled and enabled boxes.
@@ -309,11 +309,11 @@ Friend Class FCsvFldSet
 
 
     ''' <summary>
-    ''' Convert needs a choice in boxes 1 to 3. "該当なし" and "自動生成" both have length, so they count as
-    ''' chosen.
+    ''' Convert needs a choice in boxes 1 to 3. "該当なし" has length, so it counts as chosen; box 1
+    ''' disabled for a created send field ("自動生成", not an item of the list) counts too.
     ''' </summary>
     Private Sub ChkFldSet()
-        If Len(CsvFlds(1).Text) > 0 And Len(CsvFlds(2).Text) > 0 And Len(CsvFlds(3).Text) > 0 Then
+        If (Len(CsvFlds(1).Text) > 0 Or Not CsvFlds(1).Enabled) And Len(CsvFlds(2).Text) > 0 And Len(CsvFlds(3).Text) > 0 Then
             ConvertButton.Enabled = True
         Else
             ConvertButton.Enabled = False

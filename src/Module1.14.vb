@@ -284,8 +284,8 @@ Partial Module Module1
     End Function
 
     '送信ログの削除
-    Public Sub SendLogDelete(ByVal sender As Object, ByVal e As System.EventArgs)
-        If MessageBox.Show("送信ログを削除しますがよろしいですか?", _AssemblyName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
+    Public Sub SendLogDelete(ByVal sender As Object, ByVal e As System.EventArgs, Optional ByVal strTable As String = "Log", Optional ByVal strLogName As String = "送信ログ")
+        If MessageBox.Show(strLogName & "を削除しますがよろしいですか?", _AssemblyName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -296,12 +296,12 @@ Partial Module Module1
             DB.ConnectionString = setLogConnectionString()
             DBCommand.Connection = DB
             DB.Open()
-            ' Removes every row of Log. ConnLog is not touched.
-            DBCommand.CommandText = "DELETE FROM Log;"
+            ' Removes every row of strTable (Log unless the ConnLog menu passes ConnLog).
+            DBCommand.CommandText = "DELETE FROM " & strTable & ";"
             Dim intRes As Integer = DBCommand.ExecuteNonQuery()
-            MessageBox.Show("送信ログの削除が終了しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(strLogName & "の削除が終了しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-            MessageBox.Show("送信ログ削除の際にに何らかのエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(strLogName & "削除の際にに何らかのエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If DB IsNot Nothing Then
                 DB.Close()

@@ -108,7 +108,9 @@ Partial Module Module1
             End While
 
             myDR.Close()
+            If strMailSubject = "" And strMailBody = "" Then getMailText = -1 '該当する文面が無いときは空のメールを送らない
         Catch ex As Exception
+            getMailText = -1
             MessageBox.Show("予約送信の場合の本文を取得時にエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If myCn IsNot Nothing Then

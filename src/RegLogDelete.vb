@@ -20,7 +20,7 @@ Public Class RegLogDelete
     Private Sub RegLogDelete_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Stored values must lie within the spin boxes' default 0–100 range, or setting Value
         ' throws.
-        NumericUpDown1.Value = ClassRegistry.getLogSave1()
-        NumericUpDown2.Value = ClassRegistry.getLogSave2()
+        NumericUpDown1.Value = Math.Max(ClassRegistry.getLogSave1(), 0)
+        NumericUpDown2.Value = Math.Max(ClassRegistry.getLogSave2(), 0)
     End Sub
 End Class

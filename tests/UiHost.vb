@@ -6,7 +6,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Runs the program's forms on one thread with a message loop, as the program does, and answers the
 ''' message boxes and dialogs that a step opens: a message box is noted (its text) and answered with
-''' Reply; any other modal form is handed to OnDialog, which acts on it as a user would.
+''' Reply; any other modal form is handed to OnDialog, which acts on it as a user would, or, where
+''' none is set, closed with Reply.
 ''' </summary>
 Public Module UiHost
     Private host As Control
@@ -50,6 +51,8 @@ Public Module UiHost
                 f.DialogResult = Reply
             ElseIf OnDialog IsNot Nothing Then
                 OnDialog(f)
+            Else
+                f.DialogResult = Reply
             End If
         Next
     End Sub
