@@ -353,9 +353,9 @@ Partial Module Module1
         'データ行
         For intRow As Integer = 0 To dt.Rows.Count - 1
             For intCol As Integer = 0 To dt.Columns.Count - 1
-                ' Each cell is appended as its ToString text with no quoting. A DBNull cell
-                ' becomes an empty field.
-                sb.Append(dt.Rows(intRow)(intCol))
+                ' Each cell is appended as its ToString text in double quotes (inner quotes
+                ' doubled), so commas and line breaks stay in the field. A DBNull cell becomes "".
+                sb.Append("""" & dt.Rows(intRow)(intCol).ToString().Replace("""", """""") & """")
                 If intCol < dt.Columns.Count - 1 Then sb.Append(",")
             Next
             ' Every row, the last included, ends with CRLF.
