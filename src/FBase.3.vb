@@ -379,6 +379,8 @@ Partial Friend Class FBase
                     InformationLabel.Text = "送信対象数/レコード総数 ---> " & dw5.Count & " / " & dtSetDGV.Tables("SendList").Rows.Count
                     InformationLabel.ForeColor = Color.Black
                     TrueCount = dw5.Count
+                    Call setSearchColumnItems()
+                    mnuReplyCheckOff.Enabled = dtSetDGV.Tables("SendList").Columns.Contains("REPLYCHECK")
 
                     ' TestTrueCount is updated only when the second column is SENDTEST; otherwise
                     ' it keeps the value from the previous setting.

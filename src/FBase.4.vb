@@ -189,7 +189,7 @@ Partial Friend Class FBase
             SearchColumn2.Enabled = False
             SearchKey2.Enabled = True
         Else
-            SearchJoin.Enabled = False
+            SearchJoin.Enabled = True
             SearchColumn2.Enabled = False
             SearchKey2.Enabled = False
         End If

@@ -20,9 +20,9 @@ Partial Class FBase
 
     'ログを閉じて送信先一覧に戻る
     Private Sub mnuLogClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLogClose.Click, mnuConnLogClose.Click
+        DataGridView1.DataSource = Nothing
         dtSetLog.Clear()
         dtSetConnLog.Clear()
-        DataGridView1.DataSource = Nothing
         InformationLabel.Text = ""
         SelectRule_SelectedIndexChanged(SelectRule, EventArgs.Empty)
     End Sub

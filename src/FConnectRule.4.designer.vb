@@ -595,7 +595,7 @@ Partial Class FConnectRule
         Me.EditLockPassLabel.Size = New System.Drawing.Size(154, 29)
         Me.EditLockPassLabel.TabIndex = 163
         Me.EditLockPassLabel.Text = "編集パスワード"
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(14.0!, 29.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.ClientSize = New System.Drawing.Size(760, 700)

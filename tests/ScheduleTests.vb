@@ -60,6 +60,8 @@ Public Class ScheduleTests
         Dim name = "sched-due-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim due = Minute(-1)
         Dim f = UiHost.MainWindow()
+        ' The first mail of a run starts the trial, whose notice is answered with OK.
+        UiHost.OnDialog = Sub(d) If TypeOf d Is BitMailPRO9.DialogTrial Then CType(d, BitMailPRO9.DialogTrial).OK_Button.PerformClick()
         UiHost.Run(Sub()
                        UiHost.Messages.Clear()
                        MakeSetting(name, srv)
@@ -69,6 +71,7 @@ Public Class ScheduleTests
                        BitMailPRO9.getReserveDataSet()
                        Tick(f)
                    End Sub)
+        UiHost.OnDialog = Nothing
 
         Assert.Equal(New String() {}, UiHost.Messages.ToArray())
         Assert.Equal(4, srv.Mails.Count)

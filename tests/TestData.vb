@@ -4,7 +4,7 @@ Imports Mono.Data.Sqlite
 ''' Test data written straight into the SQLite files that the program's Access-type files are here:
 ''' member files made for a test, and send settings in the per-user regPRO.nbs.
 ''' </summary>
-Public Module TestData
+Friend Module TestData
 
     Public Function DataFolder() As String
         Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Pelvolor", "BitMailPRO9")

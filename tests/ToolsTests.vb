@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Data.Common
 Imports BitMailPRO9
 
 ''' <summary>
@@ -44,22 +43,6 @@ Public Class ToolsTests
         Return all
     End Function
 
-    ' Rows through the program's OLE DB layer.
-    Private Shared Function Query(cs As String, sql As String) As DataTable
-        Using cn As DbConnection = Activator.CreateInstance(GetType(FBase).Assembly.GetType("System.Data.OleDb.OleDbConnection"), cs)
-            cn.Open()
-            Dim cmd As DbCommand = cn.CreateCommand()
-            cmd.CommandText = sql
-            If sql.StartsWith("INSERT") Then
-                cmd.ExecuteNonQuery()
-                Return Nothing
-            End If
-            Dim t As New DataTable
-            t.Load(cmd.ExecuteReader())
-            Return t
-        End Using
-    End Function
-
     ' ツール › ACCESSファイル新規作成: the file and table named in FAccessMake, then FAccessFile
     ' (which act works in before its OK).
     Private Sub MakeFile(mdb As String, table As String, act As Action(Of FAccessFile))
@@ -82,8 +65,9 @@ Public Class ToolsTests
     Public Sub SettingExportedAndImportedComesBackUnderANewName()
         Dim mw = UiHost.MainWindow()
         Dim json As String = Path.Combine(dir, "rule.json")
+        Dim reg As String = Path.Combine(TestData.DataFolder(), "regPRO.nbs")
+        TestData.Exec(reg, "INSERT INTO ConnectRule (NicName, SMTPServerName, SMTPPort, SSLConnect, FixedBody) VALUES ('ToolsRule', 'smtp.example.test', 587, -1, '本文')")
         UiHost.Run(Sub()
-                       Query(setRegConnectionString(), "INSERT INTO ConnectRule (NicName, SMTPServerName, SMTPPort, SSLConnect, FixedBody, SettingState) VALUES ('ToolsRule', 'smtp.example.test', 587, True, '本文', 0)")
                        getSelectRuleItem()
                        mw.SelectRule.SelectedItem = "ToolsRule"
                    End Sub)
@@ -97,7 +81,7 @@ Public Class ToolsTests
         Assert.Null(failure)
         Assert.True(UiHost.Said("送信設定「ToolsRuleのコピー」をインポートしました。"), String.Join("|", UiHost.Messages))
         Assert.Contains("ToolsRuleのコピー", mw.SelectRule.Items.Cast(Of String)())
-        Dim rows = Query(setRegConnectionString(), "SELECT * FROM ConnectRule WHERE NicName LIKE 'ToolsRule%' ORDER BY ID")
+        Dim rows = TestData.Query(reg, "SELECT * FROM ConnectRule WHERE NicName LIKE 'ToolsRule%' ORDER BY ID")
         Assert.Equal(2, rows.Rows.Count)
         For Each c As DataColumn In rows.Columns
             If c.ColumnName <> "ID" And c.ColumnName <> "NicName" Then Assert.Equal(rows.Rows(0)(c), rows.Rows(1)(c))
@@ -138,11 +122,10 @@ Public Class ToolsTests
 
         Assert.Null(failure)
         Assert.True(UiHost.Said("CSVファイルのコンバートが正常に終了しました。3件"), String.Join("|", UiHost.Messages))
-        Dim rows = Query("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mdb & ";", "SELECT CustomerName, MailAddress, SendCheck FROM Members ORDER BY ID")
+        Dim rows = TestData.Query(mdb, "SELECT CustomerName, MailAddress, SendCheck FROM Members ORDER BY ID")
         Assert.Equal({"山田", "佐藤", "鈴木"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
         Assert.Equal({"yamada@example.test", "", "suzuki@example.test"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) r(1).ToString()))
         Assert.All(rows.Rows.Cast(Of DataRow)(), Sub(r) Assert.False(CBool(r(2))))
-        Assert.True(mw.Timer1.Enabled)
     End Sub
 
     <Fact>

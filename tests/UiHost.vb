@@ -9,7 +9,7 @@ Imports System.Reflection
 ''' Reply; any other modal form is handed to OnDialog, which acts on it as a user would, or, where
 ''' none is set, closed with Reply.
 ''' </summary>
-Public Module UiHost
+Friend Module UiHost
     Private host As Control
     Public Messages As New List(Of String)
     Public Reply As DialogResult = DialogResult.OK
