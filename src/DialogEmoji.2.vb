@@ -86,79 +86,79 @@ Partial Public Class DialogEmoji
     ''' From here the offset is still 63647, so EB_48 gives 63695. Renumbering a button without
     ''' changing its code breaks that pairing.
     ''' </summary>
-    Private Sub EB_48_Click(sender As Object, e As EventArgs)
+    Private Sub EB_48_Click(sender As Object, e As EventArgs) Handles EB_48.Click
         Try
             InsertE(Chr(63695))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_49_Click(sender As Object, e As EventArgs)
+    Private Sub EB_49_Click(sender As Object, e As EventArgs) Handles EB_49.Click
         Try
             InsertE(Chr(63696))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_50_Click(sender As Object, e As EventArgs)
+    Private Sub EB_50_Click(sender As Object, e As EventArgs) Handles EB_50.Click
         Try
             InsertE(Chr(63697))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_51_Click(sender As Object, e As EventArgs)
+    Private Sub EB_51_Click(sender As Object, e As EventArgs) Handles EB_51.Click
         Try
             InsertE(Chr(63698))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_52_Click(sender As Object, e As EventArgs)
+    Private Sub EB_52_Click(sender As Object, e As EventArgs) Handles EB_52.Click
         Try
             InsertE(Chr(63699))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_53_Click(sender As Object, e As EventArgs)
+    Private Sub EB_53_Click(sender As Object, e As EventArgs) Handles EB_53.Click
         Try
             InsertE(Chr(63700))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_54_Click(sender As Object, e As EventArgs)
+    Private Sub EB_54_Click(sender As Object, e As EventArgs) Handles EB_54.Click
         Try
             InsertE(Chr(63701))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_55_Click(sender As Object, e As EventArgs)
+    Private Sub EB_55_Click(sender As Object, e As EventArgs) Handles EB_55.Click
         Try
             InsertE(Chr(63702))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_56_Click(sender As Object, e As EventArgs)
+    Private Sub EB_56_Click(sender As Object, e As EventArgs) Handles EB_56.Click
         Try
             InsertE(Chr(63703))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_57_Click(sender As Object, e As EventArgs)
+    Private Sub EB_57_Click(sender As Object, e As EventArgs) Handles EB_57.Click
         Try
             InsertE(Chr(63704))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_58_Click(sender As Object, e As EventArgs)
+    Private Sub EB_58_Click(sender As Object, e As EventArgs) Handles EB_58.Click
         Try
             InsertE(Chr(63705))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_59_Click(sender As Object, e As EventArgs)
+    Private Sub EB_59_Click(sender As Object, e As EventArgs) Handles EB_59.Click
         Try
             InsertE(Chr(63706))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_60_Click(sender As Object, e As EventArgs)
+    Private Sub EB_60_Click(sender As Object, e As EventArgs) Handles EB_60.Click
         Try
             InsertE(Chr(63707))
         Catch ex As Exception
@@ -182,181 +182,181 @@ Partial Public Class DialogEmoji
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_64_Click(sender As Object, e As EventArgs)
+    Private Sub EB_64_Click(sender As Object, e As EventArgs) Handles EB_64.Click
         Try
             InsertE(Chr(63711))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_65_Click(sender As Object, e As EventArgs)
+    Private Sub EB_65_Click(sender As Object, e As EventArgs) Handles EB_65.Click
         Try
             InsertE(Chr(63712))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_66_Click(sender As Object, e As EventArgs)
+    Private Sub EB_66_Click(sender As Object, e As EventArgs) Handles EB_66.Click
         Try
             InsertE(Chr(63713))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_67_Click(sender As Object, e As EventArgs)
+    Private Sub EB_67_Click(sender As Object, e As EventArgs) Handles EB_67.Click
         Try
             InsertE(Chr(63714))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_68_Click(sender As Object, e As EventArgs)
+    Private Sub EB_68_Click(sender As Object, e As EventArgs) Handles EB_68.Click
         Try
             InsertE(Chr(63715))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_69_Click(sender As Object, e As EventArgs)
+    Private Sub EB_69_Click(sender As Object, e As EventArgs) Handles EB_69.Click
         Try
             InsertE(Chr(63716))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_70_Click(sender As Object, e As EventArgs)
+    Private Sub EB_70_Click(sender As Object, e As EventArgs) Handles EB_70.Click
         Try
             InsertE(Chr(63717))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_71_Click(sender As Object, e As EventArgs)
+    Private Sub EB_71_Click(sender As Object, e As EventArgs) Handles EB_71.Click
         Try
             InsertE(Chr(63718))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_72_Click(sender As Object, e As EventArgs)
+    Private Sub EB_72_Click(sender As Object, e As EventArgs) Handles EB_72.Click
         Try
             InsertE(Chr(63719))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_73_Click(sender As Object, e As EventArgs)
+    Private Sub EB_73_Click(sender As Object, e As EventArgs) Handles EB_73.Click
         Try
             InsertE(Chr(63720))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_74_Click(sender As Object, e As EventArgs)
+    Private Sub EB_74_Click(sender As Object, e As EventArgs) Handles EB_74.Click
         Try
             InsertE(Chr(63721))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_75_Click(sender As Object, e As EventArgs)
+    Private Sub EB_75_Click(sender As Object, e As EventArgs) Handles EB_75.Click
         Try
             InsertE(Chr(63722))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_76_Click(sender As Object, e As EventArgs)
+    Private Sub EB_76_Click(sender As Object, e As EventArgs) Handles EB_76.Click
         Try
             InsertE(Chr(63723))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_77_Click(sender As Object, e As EventArgs)
+    Private Sub EB_77_Click(sender As Object, e As EventArgs) Handles EB_77.Click
         Try
             InsertE(Chr(63724))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_78_Click(sender As Object, e As EventArgs)
+    Private Sub EB_78_Click(sender As Object, e As EventArgs) Handles EB_78.Click
         Try
             InsertE(Chr(63725))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_79_Click(sender As Object, e As EventArgs)
+    Private Sub EB_79_Click(sender As Object, e As EventArgs) Handles EB_79.Click
         Try
             InsertE(Chr(63726))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_80_Click(sender As Object, e As EventArgs)
+    Private Sub EB_80_Click(sender As Object, e As EventArgs) Handles EB_80.Click
         Try
             InsertE(Chr(63727))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_81_Click(sender As Object, e As EventArgs)
+    Private Sub EB_81_Click(sender As Object, e As EventArgs) Handles EB_81.Click
         Try
             InsertE(Chr(63728))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_82_Click(sender As Object, e As EventArgs)
+    Private Sub EB_82_Click(sender As Object, e As EventArgs) Handles EB_82.Click
         Try
             InsertE(Chr(63729))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_83_Click(sender As Object, e As EventArgs)
+    Private Sub EB_83_Click(sender As Object, e As EventArgs) Handles EB_83.Click
         Try
             InsertE(Chr(63730))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_84_Click(sender As Object, e As EventArgs)
+    Private Sub EB_84_Click(sender As Object, e As EventArgs) Handles EB_84.Click
         Try
             InsertE(Chr(63731))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_85_Click(sender As Object, e As EventArgs)
+    Private Sub EB_85_Click(sender As Object, e As EventArgs) Handles EB_85.Click
         Try
             InsertE(Chr(63732))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_86_Click(sender As Object, e As EventArgs)
+    Private Sub EB_86_Click(sender As Object, e As EventArgs) Handles EB_86.Click
         Try
             InsertE(Chr(63733))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_87_Click(sender As Object, e As EventArgs)
+    Private Sub EB_87_Click(sender As Object, e As EventArgs) Handles EB_87.Click
         Try
             InsertE(Chr(63734))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_88_Click(sender As Object, e As EventArgs)
+    Private Sub EB_88_Click(sender As Object, e As EventArgs) Handles EB_88.Click
         Try
             InsertE(Chr(63735))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_89_Click(sender As Object, e As EventArgs)
+    Private Sub EB_89_Click(sender As Object, e As EventArgs) Handles EB_89.Click
         Try
             InsertE(Chr(63736))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_90_Click(sender As Object, e As EventArgs)
+    Private Sub EB_90_Click(sender As Object, e As EventArgs) Handles EB_90.Click
         Try
             InsertE(Chr(63737))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_91_Click(sender As Object, e As EventArgs)
+    Private Sub EB_91_Click(sender As Object, e As EventArgs) Handles EB_91.Click
         Try
             InsertE(Chr(63738))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_92_Click(sender As Object, e As EventArgs)
+    Private Sub EB_92_Click(sender As Object, e As EventArgs) Handles EB_92.Click
         Try
             InsertE(Chr(63739))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_93_Click(sender As Object, e As EventArgs)
+    Private Sub EB_93_Click(sender As Object, e As EventArgs) Handles EB_93.Click
         Try
             InsertE(Chr(63740))
         Catch ex As Exception
@@ -367,13 +367,13 @@ Partial Public Class DialogEmoji
     ''' 63714 (94 + 63714 = 63808). It stays there up to EB_103 with 63817. Any table or loop that
     ''' rebuilds these handlers has to keep this gap.
     ''' </summary>
-    Private Sub EB_94_Click(sender As Object, e As EventArgs)
+    Private Sub EB_94_Click(sender As Object, e As EventArgs) Handles EB_94.Click
         Try
             InsertE(Chr(63808))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_95_Click(sender As Object, e As EventArgs)
+    Private Sub EB_95_Click(sender As Object, e As EventArgs) Handles EB_95.Click
         Try
             InsertE(Chr(63809))
         Catch ex As Exception
@@ -437,43 +437,43 @@ Partial Public Class DialogEmoji
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_105_Click(sender As Object, e As EventArgs)
+    Private Sub EB_105_Click(sender As Object, e As EventArgs) Handles EB_105.Click
         Try
             InsertE(Chr(63859))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_106_Click(sender As Object, e As EventArgs)
+    Private Sub EB_106_Click(sender As Object, e As EventArgs) Handles EB_106.Click
         Try
             InsertE(Chr(63860))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_107_Click(sender As Object, e As EventArgs)
+    Private Sub EB_107_Click(sender As Object, e As EventArgs) Handles EB_107.Click
         Try
             InsertE(Chr(63861))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_108_Click(sender As Object, e As EventArgs)
+    Private Sub EB_108_Click(sender As Object, e As EventArgs) Handles EB_108.Click
         Try
             InsertE(Chr(63862))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_109_Click(sender As Object, e As EventArgs)
+    Private Sub EB_109_Click(sender As Object, e As EventArgs) Handles EB_109.Click
         Try
             InsertE(Chr(63863))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_110_Click(sender As Object, e As EventArgs)
+    Private Sub EB_110_Click(sender As Object, e As EventArgs) Handles EB_110.Click
         Try
             InsertE(Chr(63864))
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub EB_111_Click(sender As Object, e As EventArgs)
+    Private Sub EB_111_Click(sender As Object, e As EventArgs) Handles EB_111.Click
         Try
             InsertE(Chr(63865))
         Catch ex As Exception

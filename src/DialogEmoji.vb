@@ -2,6 +2,11 @@ Partial Public Class DialogEmoji
     Inherits System.Windows.Forms.Form
 
 #Region "絵文字挿入"
+    ' The buttons' Chr(code) calls take the DoCoMo code through EmojiChr, as CheckEmoji does.
+    Private Shared Function Chr(ByVal code As Integer) As Char
+        Return EmojiChr(code)
+    End Function
+
     ''' <summary>
     ''' Inserts one character into whichever editor opened this dialog, chosen by EmojiFlag: 0 is a
     ''' new message, 1 a scheduled message, 2 a sorting rule. Any other value inserts nothing.

@@ -1088,7 +1088,7 @@ Partial Friend Class FConnectRule
 		Me.DatabaseType.Cursor = System.Windows.Forms.Cursors.Default
 		Me.DatabaseType.Font = New System.Drawing.Font("Meiryo UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
 		Me.DatabaseType.ForeColor = System.Drawing.SystemColors.WindowText
-		Me.DatabaseType.Items.AddRange(New Object() {"Access2007-(*.accd*)", "Excel2007-(*.xls*)", "SQL Server(NT認証)", "SQL Server(SQL Server認証)", "Oracle", "MySQL(ODBC)"})
+		Me.DatabaseType.Items.AddRange(New Object() {"Access2007-(*.accd*)", "Excel2007-(*.xls*)", "SQL Server(NT認証)", "SQL Server(SQL Server認証)", "Oracle", "MySQL(ODBC)", "PostgreSQL(ODBC)"})
 		Me.DatabaseType.Location = New System.Drawing.Point(112, 31)
 		Me.DatabaseType.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
 		Me.DatabaseType.MaxDropDownItems = 15

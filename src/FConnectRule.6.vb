@@ -493,7 +493,7 @@ Partial Friend Class FConnectRule
 
         ' The prompt appears only while the active form's caption is "送信設定". Checked set from code
         ' while another window is active shows no warning.
-        If Frm.Text = "送信設定" Then
+        If Frm IsNot Nothing AndAlso Frm.Text = "送信設定" Then
             If SSLConn.Checked Then
                 Dim res As DialogResult
                 res = MessageBox.Show("「セキュリティで保護されたパスワード認証で接続」が選択されましたが、プロバイダーやメールサーバー管理者の指示がなければこのオプションをチェックする必要はありません。",
@@ -514,7 +514,7 @@ Partial Friend Class FConnectRule
     Private Sub CcUse_CheckedChanged(sender As Object, e As EventArgs) Handles CcUse.CheckedChanged
         Dim Frm As Form = Form.ActiveForm
 
-        If Frm.Text = "送信設定" Then
+        If Frm IsNot Nothing AndAlso Frm.Text = "送信設定" Then
             ' Checking CC only shows the warning that CC addresses are visible to the other
             ' recipients. CcUse_CheckStateChanged enables the fields.
             If CcUse.Checked Then

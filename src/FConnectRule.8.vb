@@ -240,9 +240,9 @@ Partial Class FConnectRule
         SendLimitValue.Enabled = blnEdit And sendCheckClear.Checked And CheckInterval.Checked
         ReconnectInterval.Enabled = blnEdit And sendCheckClear.Checked And CheckInterval.Checked
         TrackBar1.Enabled = blnEdit
-        NewLinePosition.Enabled = blnEdit
+        NewLinePosition.Enabled = blnEdit And Not CheckStatusQuo.Checked
         CheckStatusQuo.Enabled = blnEdit
-        CheckMobile.Enabled = blnEdit
+        CheckMobile.Enabled = blnEdit And Not CheckStatusQuo.Checked
         CheckRFC.Enabled = blnEdit
         Panel1.Enabled = blnEdit
         SmtpOmit.Enabled = blnEdit

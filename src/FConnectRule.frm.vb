@@ -770,6 +770,7 @@ Partial Friend Class FConnectRule
                 Option15.Checked = True
                 AuthSystem.Text = "1"
                 SMTPPort.Text = "587"
+                MailCharCode.Text = "iso-2022-jp"
                 '*** 20140127 Add for 送信設定が存在しない場合はデフォルトをセット ***↑
             End If
         Catch ex As Exception

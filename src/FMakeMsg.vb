@@ -56,71 +56,7 @@ Partial Friend Class FMakeMsg
         Me.Enabled = False
         rv = sendMail()
         Me.Enabled = True
-        Select Case rv
-            Case 0
-                ' With no successful and no failed sends, InsertERR tells an empty recipient
-                ' selection apart from an insert field that has no value.
-                If rtnOK = 0 And rtnERR = 0 Then
-                    If InsertERR = 0 Then
-                        MessageBox.Show("送信先が1件も選択されていません。" & vbCrLf & "送信先一覧のSENDCHECKが選択されているか確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    Else
-                        MessageBox.Show("挿入文字で設定しているフィールドに値がありません。" & vbCrLf & "挿入文字の設定を変更するか挿入文字の値を確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    End If
-                Else
-                    If rtnERR > 0 Then
-                        FBase.InformationLabel.ForeColor = Color.Red
-                    Else
-                        FBase.InformationLabel.ForeColor = Color.Black
-                    End If
-                    ' Times are shown as 24-hour HH:mm:ss.
-                    FBase.InformationLabel.Text = "送信開始時間: " & String.Format("{0:HH:mm:ss}", startTime) & "  送信終了時刻: " & String.Format("{0:HH:mm:ss}", endTime) & "  / 正常送信数: " & rtnOK & "  異常送信数: " & rtnERR
-                End If
-
-            ' 1xx codes are POP3 failures, 2xx are SMTP connection and authentication failures,
-            ' and 3xx are errors in the send process. Any code not listed here shows nothing.
-            Case 100
-                MessageBox.Show("POP3サーバーへの接続に失敗しました。" & vbCrLf & "送信設定のPOP3サーバー名を確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 101
-                MessageBox.Show("POP3のユーザー名を確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 102
-                MessageBox.Show("POP3のユーザー名又はパスワードを確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 200
-                MessageBox.Show("SMTPサーバー名ならびにポート番号を確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 201
-                MessageBox.Show("SMTPサーバーに接続できません。" & vbCrLf & "送信設定のSMTPサーバー名を確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-
-            Case 202
-                MessageBox.Show("EHLOコマンドが拒否されました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 203
-                MessageBox.Show("HELOコマンドが拒否されました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 204
-                MessageBox.Show("SSL接続の送信処理でSMTPサーバーに接続できません。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 211
-                MessageBox.Show("SMTP認証(PLAN)に失敗しました。" & vbCrLf & "SMTPサーバーがPLANの認証をサポートいるか確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 221
-                MessageBox.Show("SMTP認証(LOGIN)に失敗しました。" & vbCrLf & "SMTPサーバーがLOGINの認証をサポートいるか確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 222
-                MessageBox.Show("SMTP認証(LOGIN)に失敗しました。" & vbCrLf & "SMTPのアカウントを確認してください", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 223
-                MessageBox.Show("SMTP認証(LOGIN)に失敗しました。" & vbCrLf & "SMTPのアカウント又はパスワードを確認してください", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 231
-                MessageBox.Show("SMTP認証(CRAM-MD5)に失敗しました。" & vbCrLf & "SMTPサーバーがCRAM-MD5の認証をサポートいるか確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 232
-                MessageBox.Show("SMTP認証(CRAM-MD5)に失敗しました。" & vbCrLf & "SMTPのアカウント又はパスワードを確認してください", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 251
-                MessageBox.Show("SMTP認証(CRAM-MD5)に失敗しました。" & vbCrLf & "SMTPのアカウント又はパスワードを確認してください", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 252
-                MessageBox.Show("SMTP認証(CRAM-MD5)に失敗しました。" & vbCrLf & "SMTPのアカウント又はパスワードを確認してください", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Case 300
-                Select Case dbFileTypeFlag
-                    Case 10, 11
-                        MessageBox.Show("メール送信のプロセスでエラーが発生しました。" & vbCrLf & vbCrLf & "データファイルがExcelの場合、送信先選択として指定したフィールド、又は、テスト送信先で指定したフィールドのデータを確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    Case Else
-                        MessageBox.Show("メール送信のプロセスで原因不明のエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                End Select
-            Case 303
-                MessageBox.Show("HTML形式のメールには、本文に<body>などのタグが必要です。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End Select
+        ShowSendResult(rv)
     End Sub
 
     ''プレビュー
@@ -132,7 +68,7 @@ Partial Friend Class FMakeMsg
             intSendMode = 0
         End If
         strMailSubjectORG = MailSubject.Text
-        strMailMessageORG = MailBody.Text
+        strMailMessageORG = MailBody.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         ' SendBeginningPre sets strMailSubject only when its checks pass or the user goes on.
         strMailSubject = Nothing
         SendBeginningPre(strMailSubjectORG, strMailMessageORG)

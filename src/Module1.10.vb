@@ -618,6 +618,17 @@ Partial Module Module1
     End Function
 
     ''' <summary>
+    ''' The character of a DoCoMo emoji Shift_JIS code (user-defined area F040-F9FC), as Windows'
+    ''' code page 932 gives it: the private-use area from U+E000, 188 codes per lead byte. Chr()
+    ''' gives it only under a Japanese code page, and Mono's shift_jis does not decode that area.
+    ''' DialogEmoji inserts and CheckEmoji looks for this character.
+    ''' </summary>
+    Public Function EmojiChr(ByVal code As Integer) As Char
+        Dim trail As Integer = code And &HFF
+        Return ChrW(&HE000 + ((code >> 8) - &HF0) * 188 + trail - If(trail < &H80, &H40, &H41))
+    End Function
+
+    ''' <summary>
     ''' Replaces every emoji found in strTarget with a "{@}EMOJI_n{@}" marker and stores that row's
     ''' carrier codes in slot n of the module arrays. One Replace covers all occurrences, so a
     ''' character uses one slot per call.
@@ -656,7 +667,7 @@ Partial Module Module1
                 Dim d As String = dr("d1").ToString() & dr("d2").ToString()
 
                 '該当の文字(絵文字)検索
-                Dim ch As Char = Chr(CInt("&H" & d))
+                Dim ch As Char = EmojiChr(CInt("&H" & d))
                 Dim t As Integer = strTarget.IndexOf(ch)
 
                 '該当の文字あり

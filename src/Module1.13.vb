@@ -43,7 +43,7 @@ Partial Module Module1
         Dim pathPos As Integer = 0
         Try
             '値がない場合 -1を返す
-            pathPos = FilePath.LastIndexOf("\")
+            pathPos = FilePath.LastIndexOfAny(New Char() {"\"c, "/"c})
         Catch ex As Exception
         End Try
         ' With no backslash pathPos is -1, so the whole string is returned. "C:\a\b.txt" gives

@@ -553,6 +553,14 @@ Partial Module Module1
         FBase.ProgressBar1.Visible = True
         RegularFlag = 0
         rv = sendMail()
+        ShowSendResult(rv)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the outcome of sendMail: the counts in FBase.InformationLabel, or the message for its
+    ''' error code. AutoSendBeginning and FMakeMsg both call it.
+    ''' </summary>
+    Sub ShowSendResult(ByVal rv As Int16)
         Select Case rv
             Case 0
                 ' With no successful and no failed sends, InsertERR tells an empty recipient

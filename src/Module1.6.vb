@@ -141,7 +141,7 @@ Partial Module Module1
             ' The opening ConnLog row always has code 0. Its parameters bind by position, in
             ' the order of the question marks.
             cmdLog.Parameters.AddWithValue("@SettingName", If(strSettingName, ""))
-            cmdLog.Parameters.AddWithValue("@MailSubject", If(strMailSubjectLog, ""))
+            cmdLog.Parameters.AddWithValue("@MailSubject", SetEmoji_Text(strMailSubjectORG))
             cmdLog.Parameters.AddWithValue("@ConnectionProcess", sendChk)
             cmdLog.Parameters.AddWithValue("@ResultNote", sendContent)
             cmdLog.ExecuteNonQuery()
@@ -419,6 +419,10 @@ Partial Module Module1
                                 Case 240
                                     sendContent = "SMTP認証のプロセスで原因不明のエラーが発生しました。"
                             End Select
+                            If rtnCode > 0 Then
+                                sendChk = "SMTP認証"
+                                GoTo errorSet
+                            End If
                         Else
                             rtnCode = 0
                         End If
@@ -943,7 +947,6 @@ Partial Module Module1
 
                                 Else
                                     ' ターゲットメールを決定
-                                    rtnCode = CheckAddress(sendAddress.Trim())
                                     If rtnCode <> 301 Then
                                         Dim targetMail As Integer
                                         ' These suffix checks are case-sensitive, so a domain
@@ -1470,9 +1473,7 @@ Partial Module Module1
 
                             'ログデータベースへの書き込み処理
                             If InsertFlag = 0 Then
-                                ' Only strUniqueSubject goes into the Log insert below. The
-                                ' quote-escaped strMailSubjectLog is what the opening ConnLog
-                                ' row of a run reads.
+                                ' Only strUniqueSubject goes into the Log insert below.
                                 strUniqueSubject = SetEmoji_Text(strMailSubject)
                                 strMailSubjectLog = Replace(strUniqueSubject, "'", "'& chr(39) &'")
                             Else
@@ -1650,7 +1651,7 @@ noError:
             ' This uses the same positional binding as the opening ConnLog row: setting name,
             ' subject, process, note.
             cmdLog.Parameters.AddWithValue("@SettingName", If(strSettingName, ""))
-            cmdLog.Parameters.AddWithValue("@MailSubject", If(strMailSubject, ""))
+            cmdLog.Parameters.AddWithValue("@MailSubject", SetEmoji_Text(strMailSubjectORG))
             cmdLog.Parameters.AddWithValue("@ConnectionProcess", If(sendChk, ""))
             cmdLog.Parameters.AddWithValue("@ResultNote", If(sendContent, ""))
 

@@ -720,7 +720,7 @@ Partial Module Module1
             ADOcn.Open()
 
             '必要フィールドのみレコードセットに設定
-            ADOcm = New OleDbCommand("SELECT * FROM " & tmpTableName, ADOcn)
+            ADOcm = New OleDbCommand("SELECT * FROM [" & tmpTableName & "]", ADOcn)
 
             'Execute メソッドで全てのレコードを返す SQL ステートメントを実行します
             ADOdr = ADOcm.ExecuteReader

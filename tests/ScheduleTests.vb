@@ -67,7 +67,7 @@ Public Class ScheduleTests
                        MakeSetting(name, srv)
                        Sql(BitMailPRO9.setRsvConnectionString(), "INSERT INTO MailData (NicName, Subject, BodyMessage, Attach1, Attach2, Attach3) VALUES (?, 'Reserved subject', 'Reserved body', '', '', '')", name)
                        Reserve(name, name, due, "通常", 0, "")
-                       Reserve(name, name, due, "リピート", 1, "日")
+                       Reserve(name, name, due.AddMinutes(-1), "リピート", 1, "日")
                        BitMailPRO9.getReserveDataSet()
                        Tick(f)
                    End Sub)
@@ -81,7 +81,7 @@ Public Class ScheduleTests
                        Dim rsv = BitMailPRO9.setRsvConnectionString()
                        Assert.Equal("終了", Sql(rsv, "SELECT rsvState FROM TimeTable WHERE rsvSetupName=? AND rsvMode='通常'", name))
                        Assert.Equal("予約", Sql(rsv, "SELECT rsvState FROM TimeTable WHERE rsvSetupName=? AND rsvMode='リピート'", name))
-                       Assert.Equal(due.AddDays(1), CDate(Sql(rsv, "SELECT rsvTime FROM TimeTable WHERE rsvSetupName=? AND rsvMode='リピート'", name)))
+                       Assert.Equal(due.AddMinutes(-1).AddDays(1), CDate(Sql(rsv, "SELECT rsvTime FROM TimeTable WHERE rsvSetupName=? AND rsvMode='リピート'", name)))
                        Assert.True(f.Timer1.Enabled)
                    End Sub)
     End Sub
@@ -99,23 +99,41 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
+    Public Sub ReservationWhoseMailTextIsGoneSendsNoEmptyMail()
+        Dim srv As New MailServer()
+        Dim name = "sched-gone-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim f = UiHost.MainWindow()
+        UiHost.Run(Sub()
+                       MakeSetting(name, srv)
+                       Reserve(name, name, Minute(-1), "通常", 0, "")
+                       BitMailPRO9.getReserveDataSet()
+                       Tick(f)
+                       Assert.Equal("異常終了", Sql(BitMailPRO9.setRsvConnectionString(), "SELECT rsvState FROM TimeTable WHERE rsvSetupName=?", name))
+                   End Sub)
+        Assert.Empty(srv.Mails)
+    End Sub
+
+    <Fact>
     Public Sub FReserveRefusesAReservationWithNoMailText()
         Dim name = "sched-nomail-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim f = UiHost.MainWindow()
         Dim acted = False
         UiHost.Run(Sub()
                        UiHost.Messages.Clear()
-                       Sql(BitMailPRO9.setRegConnectionString(), "INSERT INTO ConnectRule (NicName) VALUES (?)", name)
+                       Sql(BitMailPRO9.setRegConnectionString(), "INSERT INTO ConnectRule (NicName, FixedSubject, FixedBody) VALUES (?, '', '')", name)
                    End Sub)
         UiHost.OnDialog = Sub(d)
                               Dim r = TryCast(d, BitMailPRO9.FReserve)
                               If r Is Nothing OrElse acted Then Return
                               acted = True
-                              r.SetupName.SelectedIndex = r.SetupName.Items.IndexOf(name)
-                              r.MailClassData.Checked = True
-                              r.MailName.SelectedIndex = -1
-                              r.AddButton.PerformClick()
-                              r.CloseButton.PerformClick()
+                              ' Acts after this call returns, so that the message boxes it opens are answered.
+                              r.BeginInvoke(Sub()
+                                                r.SetupName.SelectedIndex = r.SetupName.Items.IndexOf(name)
+                                                r.MailClassData.Checked = True
+                                                r.MailName.SelectedIndex = -1
+                                                r.AddButton.PerformClick()
+                                                r.CloseButton.PerformClick()
+                                            End Sub)
                           End Sub
         Try
             UiHost.Run(Sub() f.mnuReserve.PerformClick())

@@ -14,6 +14,7 @@ Friend Module UiHost
     Public Messages As New List(Of String)
     Public Reply As DialogResult = DialogResult.OK
     Public OnDialog As Action(Of Form)
+    Private acting As Boolean
 
     Public Sub Run(action As Action)
         If host Is Nothing Then
@@ -27,6 +28,9 @@ Friend Module UiHost
                                     ready.Set()
                                     Application.Run()
                                 End Sub)
+            ' Forms are disposed on their own thread before the tests' domain unloads; left to the
+            ' finalizers, Mono's controls fail there and the unload never ends.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() host.Invoke(New Action(AddressOf DisposeForms))
             t.SetApartmentState(ApartmentState.STA)
             t.IsBackground = True
             t.Start()
@@ -43,6 +47,18 @@ Friend Module UiHost
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
     End Sub
 
+    Private Sub DisposeForms()
+        Dim forms = BitMailPRO9.My.MyProject.Forms
+        For Each fi In forms.GetType().GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+            Dim f = TryCast(fi.GetValue(forms), Form)
+            If f IsNot Nothing Then f.Dispose()
+        Next
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Application.ExitThread()
+    End Sub
+
     Private Sub AnswerModals(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible OrElse Not f.Modal Then Continue For
@@ -50,7 +66,19 @@ Friend Module UiHost
                 Messages.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))))
                 f.DialogResult = Reply
             ElseIf OnDialog IsNot Nothing Then
-                OnDialog(f)
+                ' Run from the message loop, not inside this tick, so that the timer still answers
+                ' the message boxes that the dialog's buttons open.
+                If Not acting Then
+                    acting = True
+                    Dim act = OnDialog
+                    host.BeginInvoke(New Action(Sub()
+                                                    Try
+                                                        act(f)
+                                                    Finally
+                                                        acting = False
+                                                    End Try
+                                                End Sub))
+                End If
             Else
                 f.DialogResult = Reply
             End If
