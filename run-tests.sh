@@ -13,4 +13,4 @@ fi
 dotnet build tests/BitMailPRO9.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 out=tests/bin/Debug/net48
 export HOME="$(mktemp -d)" MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$out/xunit.console.exe" "$out/BitMailPRO9.Tests.dll" -noshadow -parallel none -nocolor
+timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$out/xunit.console.exe" "$out/BitMailPRO9.Tests.dll" -noshadow -parallel none -nocolor

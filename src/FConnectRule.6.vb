@@ -475,6 +475,8 @@ Partial Friend Class FConnectRule
         ' SelectedValue is the ID column bound in setOAuthProvider. It is Nothing when the list is
         ' empty or nothing is selected. The value is stored before SmtpConnectTest runs.
         strOAuthProviderCode = cmbOAuthProvider.SelectedValue
+        ' A token refreshed by the test is written to this setting's row (TokenInfoUpdate).
+        strNicName = NicName.Text.Trim
 
         Cursor.Current = Cursors.WaitCursor
         RC = SmtpConnectTest(0)

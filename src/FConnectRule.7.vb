@@ -137,8 +137,8 @@ Partial Class FConnectRule
         btnAccountVerify.Enabled = isGoogleSelectedVal
         btnGetAuthorizeCode.Enabled = Not isGoogleSelectedVal
         txtAuthorizeCode.Enabled = Not isGoogleSelectedVal
-        txtAuthorizeCode.BackColor = DirectCast(IIf(txtAuthorizeCode.Enabled, ColorTranslator.FromOle(-2147483643), ColorTranslator.FromOle(-2147483633)), Color)
-        txtRefreshToken.BackColor = DirectCast(IIf(txtAuthorizeCode.Enabled, ColorTranslator.FromOle(-2147483643), ColorTranslator.FromOle(-2147483633)), Color)
+        txtAuthorizeCode.BackColor = DirectCast(IIf(txtAuthorizeCode.Enabled, SystemColors.Window, SystemColors.Control), Color)
+        txtRefreshToken.BackColor = DirectCast(IIf(txtAuthorizeCode.Enabled, SystemColors.Window, SystemColors.Control), Color)
         btnGetToken.Enabled = Not isGoogleSelectedVal
         txtRefreshToken.Enabled = Not isGoogleSelectedVal
 

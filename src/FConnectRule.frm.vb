@@ -562,7 +562,7 @@ Partial Friend Class FConnectRule
                         ' Only a non-empty code changes the selection. Otherwise the combo keeps
                         ' what setOAuthProvider selected.
                         If dr("OAuthProvider") <> "" Then
-                            cmbOAuthProvider.SelectedValue = dr("OAuthProvider")
+                            cmbOAuthProvider.SelectedValue = CInt(Val(dr("OAuthProvider")))
                         End If
                     End If
                     ' Taken from the combo rather than the column, so it reflects the selection

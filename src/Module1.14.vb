@@ -402,11 +402,12 @@ Partial Module Module1
             Next
 
 
-            'SingleTenantだった場合
-            Dim isSingle As Object = FConnectRule.Option18.Checked And FConnectRule.isMicrosoftSingleSelected()
+            'SingleTenantだった場合（送信設定画面を表示中は画面の選択、送信中は送信設定のプロバイダと保存済みのテナントID）
+            Dim blnForm As Boolean = FConnectRule.Visible
+            Dim isSingle As Object = If(blnForm, FConnectRule.Option18.Checked And FConnectRule.isMicrosoftSingleSelected(), strOAuthProviderCode = "3")
             If isSingle Then
                 '個別URLの場合はフォームから生成
-                strURL = GmailUtil.MSSinglePrefix & FConnectRule.txtTenantID.Text.Trim() & GmailUtil.MSSingleSuffixToken
+                strURL = GmailUtil.MSSinglePrefix & If(blnForm, FConnectRule.txtTenantID.Text.Trim(), GetMicrosoftSingleTenantId()) & GmailUtil.MSSingleSuffixToken
             End If
 
             'Providerコードから必要パラメータを取得(プロバイダ:client_id,client_secret,redirect_uri,etc... 処理区分:code,grant_type,etc...)
@@ -440,7 +441,7 @@ Partial Module Module1
                     work = Replace(pRow("ParamValue").ToString(), "@code", strAuthOrRe)
                 ElseIf pRow("ParamValue").ToString() = "@grant" Then
                     work = Replace(pRow("ParamValue").ToString(), "@grant", strGrantType)
-                ElseIf pRow("ParamName").ToString() = "client_id" And FConnectRule.isMicrosoftSingleSelected() Then
+                ElseIf pRow("ParamName").ToString() = "client_id" And blnForm AndAlso FConnectRule.isMicrosoftSingleSelected() Then
                     work = FConnectRule.txtClientID.Text.Trim()
                 Else
                     work = pRow("ParamValue").ToString()

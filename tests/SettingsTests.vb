@@ -15,7 +15,8 @@ Public Class SettingsTests
         UiHost.OnDialog = Sub(d)
                               If done OrElse TypeOf d IsNot FConnectRule Then Return
                               done = True
-                              act(DirectCast(d, FConnectRule))
+                              ' Run from the dialog's own message loop, so that its message boxes are answered.
+                              d.BeginInvoke(Sub() act(DirectCast(d, FConnectRule)))
                           End Sub
         Try
             UiHost.Run(Sub()
@@ -64,7 +65,7 @@ Public Class SettingsTests
                            End Sub)
         UiHost.Run(Sub()
                        Assert.Equal(name, f.SelectRule.Text)
-                       Assert.Equal(1, CType(f.DataGridView1.DataSource, DataView).Count)
+                       Assert.Equal(1, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                    End Sub)
 
         Dim seen As String = ""
@@ -131,7 +132,7 @@ Public Class SettingsTests
                                d.Pop3Password.Text = pass
                                UiHost.Messages.Clear()
                                d.TestButton.PerformClick()
-                               results.Add(auth.Text & ":" & String.Join("/", UiHost.Messages))
+                               results.Add(auth.Text & ":" & String.Join("/", UiHost.Messages.Select(Function(m) m.Trim())))
                            Next
                        Next
                        d.Close()

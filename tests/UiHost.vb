@@ -14,7 +14,7 @@ Friend Module UiHost
     Public Messages As New List(Of String)
     Public Reply As DialogResult = DialogResult.OK
     Public OnDialog As Action(Of Form)
-    Private acting As Boolean
+    Private ReadOnly acting As New HashSet(Of Form)
 
     Public Sub Run(action As Action)
         If host Is Nothing Then
@@ -65,17 +65,19 @@ Friend Module UiHost
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))))
                 f.DialogResult = Reply
+            ElseIf TypeOf f Is BitMailPRO9.DialogTrial Then
+                ' The trial notice that the first send shows.
+                f.DialogResult = DialogResult.OK
             ElseIf OnDialog IsNot Nothing Then
                 ' Run from the message loop, not inside this tick, so that the timer still answers
-                ' the message boxes that the dialog's buttons open.
-                If Not acting Then
-                    acting = True
+                ' the message boxes and dialogs that the dialog's buttons open.
+                If acting.Add(f) Then
                     Dim act = OnDialog
                     host.BeginInvoke(New Action(Sub()
                                                     Try
                                                         act(f)
                                                     Finally
-                                                        acting = False
+                                                        acting.Remove(f)
                                                     End Try
                                                 End Sub))
                 End If
