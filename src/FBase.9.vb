@@ -29,12 +29,12 @@ Partial Class FBase
 
     '送信ログCSVエクスポート
     Private Sub mnuLogCsvExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLogCsvExport.Click
-        Call exportLog(dtSetLog, "Log", "SendLog")
+        Call exportLog("Log", "SendLog")
     End Sub
 
     '接続ログCSVエクスポート
     Private Sub mnuConnLogCsvExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuConnLogCsvExport.Click
-        Call exportLog(dtSetConnLog, "ConnLog", "ConnLog")
+        Call exportLog("ConnLog", "ConnLog")
     End Sub
 
     '送信ログ全削除
@@ -70,6 +70,8 @@ Partial Class FBase
 
     'ログを読み込んで DataGridView1 に表示（表示・検索項目・件数は全表示と同じ）
     Private Sub showLog(ByVal ds As DataSet, ByVal strTable As String, ByVal strMember As String, ByVal flag As Int16)
+        '表示中の表を読み直す前に外す（表示中のまま読み直すと DataGridView が壊れる）
+        DataGridView1.DataSource = Nothing
         If getLogDataSet(ds, strTable, strMember) <> 0 Then Exit Sub
         FBaseStateFlag = flag
         SendMailList.Visible = False
@@ -97,8 +99,9 @@ Partial Class FBase
         End Try
     End Function
 
-    'ログをCSVファイルに出力
-    Private Sub exportLog(ByVal ds As DataSet, ByVal strTable As String, ByVal strMember As String)
+    'ログをCSVファイルに出力（表示中のログとは別に読み込む）
+    Private Sub exportLog(ByVal strTable As String, ByVal strMember As String)
+        Dim ds As New DataSet()
         Dim sfd As New SaveFileDialog()
         sfd.Filter = "CSVファイル(*.csv)|*.csv"
         sfd.FileName = strMember & ".csv"

@@ -428,10 +428,8 @@ Partial Friend Class FConnectRule
 
                 Me.Label1.Visible = True
                 Me.Label1.Text = "テーブル名"
-                ' This case uses its own coordinates, not the 9 and 112 columns of the other
-                ' server cases. A layout change for this row must be made here separately.
-                Me.Label1.Location = New System.Drawing.Point(8, 100)
-                Me.CTable.Location = New System.Drawing.Point(96, 97)
+                Me.Label1.Location = New System.Drawing.Point(9, 125)
+                Me.CTable.Location = New System.Drawing.Point(112, 121)
 
                 Me.Label69.Visible = True
 
@@ -439,11 +437,11 @@ Partial Friend Class FConnectRule
                 Me.dbUserID.Enabled = True
 
                 Me.Label66.Visible = True
-                Me.Label66.Location = New System.Drawing.Point(227, 73)
+                Me.Label66.Location = New System.Drawing.Point(265, 91)
 
                 Me.dbPasswd.Visible = True
                 Me.dbPasswd.Enabled = True
-                Me.dbPasswd.Location = New System.Drawing.Point(299, 73)
+                Me.dbPasswd.Location = New System.Drawing.Point(349, 91)
 
         End Select
     End Sub

@@ -39,7 +39,7 @@ Partial Class FConnectRule
             {"SmtpPassword", EncryptPass(SmtpPassword.Text)}, {"SSLConnect", SSLConn.Checked}, {"SMTPoverSSL", SSLSend.Checked},
             {"POP3ServerName", POP3ServerName.Text}, {"POP3Port", CInt(Val(POP3Port.Text))}, {"Pop3Account", Pop3Account.Text},
             {"Pop3Password", EncryptPass(Pop3Password.Text)}, {"APOP", APOP.Checked},
-            {"Sender", Sender.Text}, {"address", address.Text}, {"ReplyAddress", ReplyAddress.Text}, {"BccAddress", BccAddress.Text},
+            {"Sender", Me.Sender.Text}, {"address", address.Text}, {"ReplyAddress", ReplyAddress.Text}, {"BccAddress", BccAddress.Text},
             {"CcUse", CcUse.Checked}, {"CCName", CCName.Text}, {"CCEmail", CCEmail.Text},
             {"SenderChange", SenderChange.Checked}, {"SenderName", SenderName.Text}, {"SenderEmail", SenderEmail.Text}, {"SmtpOmit", SmtpOmit.Checked},
             {"import", importFlag.Checked}, {"memberFlag", memberFlag.Checked}, {"MemberStr", MemberStr.Text}, {"MemberFormat", CInt(Val(MemberFormat.Text))},

@@ -62,6 +62,7 @@ Partial Module Module1
                 Else
                     SslSendMode = False
                 End If
+                blnOAuthConnect = FConnectRule.Option18.Checked
                 strSMTPServerName = FConnectRule.SMTPServerName.Text
                 strSmtpAccount = FConnectRule.SmtpAccount.Text
                 strSmtpPassword = FConnectRule.SmtpPassword.Text

@@ -56,6 +56,7 @@ Public Class SettingsTests
                                d.SMTPPort.Text = "2525"
                                d.SmtpAccount.Text = "taro"
                                d.SmtpPassword.Text = "pa's"
+                               d.Sender.Text = "Taro"
                                d.address.Text = "taro@example.test"
                                d.Option10.Checked = True
                                d.ComboBox0.SelectedItem = "Company"
@@ -71,14 +72,14 @@ Public Class SettingsTests
         Dim seen As String = ""
         OpenSetting(f, name, Sub(d)
                                  seen = String.Join("|", d.NicName.Text, d.AuthSystem.Text, d.Option16.Checked, d.SMTPServerName.Text, d.SMTPPort.Text,
-                                                    d.SmtpAccount.Text, d.SmtpPassword.Text, d.address.Text, d.DatabaseType.Text, d.defTable.Text,
+                                                    d.SmtpAccount.Text, d.SmtpPassword.Text, d.Sender.Text, d.address.Text, d.DatabaseType.Text, d.defTable.Text,
                                                     d.CTable.Text, d.CIDNo.Text, d.CSendCheck.Text, d.CName.Text, d.CEmail.Text,
                                                     d.Option10.Checked, d.ComboBox0.Text, d.ComboBox0.Enabled, d.ComboBox5.Enabled,
                                                     d.Option8.Checked, d.cmbOAuthProvider.SelectedIndex, d.cboMailChar.Text)
                                  d.SMTPPort.Text = "2626"
                                  d.CloseButton.PerformClick()
                              End Sub)
-        Assert.Equal(String.Join("|", name, "2", True, "127.0.0.1", "2525", "taro", "pa's", "taro@example.test", "Access2007-(*.accd*)", member,
+        Assert.Equal(String.Join("|", name, "2", True, "127.0.0.1", "2525", "taro", "pa's", "Taro", "taro@example.test", "Access2007-(*.accd*)", member,
                                  "Members", "ID", "SendCheck", "CustomerName", "MailAddress", True, "Company", True, False, True, 2, "日本語(JIS)"), seen)
         Dim rows = TestData.Query(Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "SELECT SMTPPort FROM ConnectRule WHERE NicName = '" & name & "'")
         Assert.Equal("2626", String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString())))
@@ -117,6 +118,7 @@ Public Class SettingsTests
         Dim results As New List(Of String)
         UiHost.Run(Sub()
                        targetNicName = ""
+                       blnOAuthConnect = True  ' as an OAuth setting chosen in the main window leaves it
                        Dim d = BitMailPRO9.My.MyProject.Forms.FConnectRule
                        d.Show()
                        d.SMTPServerName.Text = "127.0.0.1"

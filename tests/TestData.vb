@@ -49,8 +49,8 @@ Friend Module TestData
         BitMailPRO9.Module1.CryptFlag = "Pass"
         BitMailPRO9.Module5.Encrypt(srv.Password)
         Exec(IO.Path.Combine(DataFolder(), "regPRO.nbs"),
-             "INSERT INTO ConnectRule (NicName, SMTPServerName, SMTPPort, AuthSystem, SmtpAccount, SmtpPassword, Sender, address, dbFileType, defTable, CTable, CIDNo, CSendCheck, CTestSend, CEmail, CName, CCompany, CAttach1, InsertNum, iStr1, MailCharacter) " &
-             "VALUES (?, '127.0.0.1', ?, 1, ?, ?, 'Sender', 'sender@example.test', 1, ?, 'Members', 'ID', 'SendCheck', 'TestSend', 'MailAddress', 'CustomerName', 'Company', 'Attach', 1, 'Company', 'iso-2022-jp')",
+             "INSERT INTO ConnectRule (NicName, SMTPServerName, SMTPPort, POP3Port, AuthSystem, SmtpAccount, SmtpPassword, Sender, address, dbFileType, defTable, CTable, CIDNo, CSendCheck, CTestSend, CEmail, CName, CCompany, CAttach1, InsertNum, iStr1, MailCharacter) " &
+             "VALUES (?, '127.0.0.1', ?, 110, 1, ?, ?, 'Sender', 'sender@example.test', 1, ?, 'Members', 'ID', 'SendCheck', 'TestSend', 'MailAddress', 'CustomerName', 'Company', 'Attach', 1, 'Company', 'iso-2022-jp')",
              name, srv.SmtpPort, MailServer.User, BitMailPRO9.Module1.CryptPasswd, memberFile)
     End Sub
 End Module

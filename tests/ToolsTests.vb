@@ -11,12 +11,14 @@ Public Class ToolsTests
 
     ' Answers each dialog a step opens once, after the step has gone on to wait for it: a file dialog
     ' gets the next of files typed into its name box, then Open/Save; a form of the program goes to act.
+    ' The dialog taken is the innermost one open (UiHost offers the outermost while it stays open).
     Private Sub Answer(files As Queue(Of String), act As Action(Of Form))
         Dim seen As New HashSet(Of Form)
         UiHost.Messages.Clear()
         failure = Nothing
-        UiHost.OnDialog = Sub(f)
-                              If Not seen.Add(f) Then Return
+        UiHost.OnDialog = Sub(outer)
+                              Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible And x.Modal)
+                              If f.GetType().Name = "MessageBoxForm" OrElse Not seen.Add(f) Then Return
                               f.BeginInvoke(Sub()
                                                 Try
                                                     If f.GetType().Namespace = "System.Windows.Forms" Then
