@@ -34,8 +34,6 @@ Public Class ScheduleTests
     Private Shared Function Setting(prefix As String, srv As MailServer) As String
         Dim name = prefix & Guid.NewGuid().ToString("N").Substring(0, 8)
         TestData.AddSetting(name, TestData.MemberFile("a@example.test,A,Co,1", "b@example.test,B,Co,1", "c@example.test,C,Co"), srv)
-        ' getAccountTableName converts POP3Port with no Null check (FConnectRule saves its 110).
-        TestData.Exec(IO.Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "UPDATE ConnectRule SET POP3Port=110 WHERE NicName=?", name)
         Return name
     End Function
 
