@@ -14,7 +14,6 @@ Public Class LogTests
         Dim name = "log-view-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim f = UiHost.MainWindow()
         TestData.AddSetting(name, TestData.MemberFile("view@example.test,V,Co,1"), srv)
-        TestData.Exec(Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "UPDATE ConnectRule SET POP3Port=110 WHERE NicName=?", name)
         UiHost.Run(Sub()
                        BitMailPRO9.getSelectRuleItem()
                        f.SelectRule.SelectedItem = name
@@ -106,7 +105,6 @@ Public Class LogTests
         Dim opened As New List(Of Form)
         Dim f = UiHost.MainWindow()
         TestData.AddSetting(name, TestData.MemberFile("sig@example.test,S,Co,1"), srv)
-        TestData.Exec(Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "UPDATE ConnectRule SET POP3Port=110 WHERE NicName=?", name)
         ' 署名設定: 新規作成 in the list, then the signature typed in FSign; the reserved mail:
         ' 新規作成 in the list, then the body with the signature put at its end from the 署名 menu.
         UiHost.OnDialog = Sub(d)

@@ -21,7 +21,7 @@ Public Class OAuthTests
         UiHost.MainWindow()
         Dim name = "oauth-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         TestData.AddSetting(name, TestData.MemberFile("to@example.test,To,Co,1"), srv)
-        TestData.Exec(RegFile, "UPDATE ConnectRule SET POP3Port=110, AuthSystem=4, OAuthConnect=-1, OAuthProvider='2', RefreshToken=? WHERE NicName=?", refreshToken, name)
+        TestData.Exec(RegFile, "UPDATE ConnectRule SET AuthSystem=4, OAuthConnect=-1, OAuthProvider='2', RefreshToken=? WHERE NicName=?", refreshToken, name)
         Return name
     End Function
 

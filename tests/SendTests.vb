@@ -14,8 +14,7 @@ Public Class SendTests
         Dim name = "send-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim members = TestData.MemberFile(rows)
         TestData.AddSetting(name, members, srv)
-        ' AddSetting leaves POP3Port empty, which getAccountTableName refuses.
-        TestData.Exec(Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "UPDATE ConnectRule SET POP3Port=110, sendCheckClear=-1" & more & " WHERE NicName=?", name)
+        TestData.Exec(Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "UPDATE ConnectRule SET sendCheckClear=-1" & more & " WHERE NicName=?", name)
         Return (name, members)
     End Function
 

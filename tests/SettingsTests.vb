@@ -124,6 +124,7 @@ Public Class SettingsTests
                        d.SMTPServerName.Text = "127.0.0.1"
                        d.SMTPPort.Text = srv.SmtpPort
                        d.SmtpAccount.Text = MailServer.User
+                       d.address.Text = "sender@example.test"
                        d.POP3ServerName.Text = "127.0.0.1"
                        d.POP3Port.Text = srv.Pop3Port
                        d.Pop3Account.Text = MailServer.User
