@@ -34,27 +34,9 @@ Partial Friend Class FMakeMsg
         strMailBody = CheckEmoji(MailBody.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf))
         strMailBodyOrg = strMailBody
 
-        Dim rv As Int16
-
-        If String.IsNullOrEmpty(strWFlag) Then
-            strWFlag = 0
-        End If
-        If strWFlag = 1 Then
-            MasterWhere = MakeMasterWhere()
-        ElseIf strWFlag = 2 Then
-            MasterWhere = strWString
-        End If
-
-        Dim WinSize As Size
-        WinSize = FBase.ClientSize
-
-        FBase.InformationLabel.Location = New System.Drawing.Point(380, 60)
-        FBase.InformationLabel.Size = New System.Drawing.Size(WinSize.Width - 350, 20)
-        FBase.ProgressBar1.Visible = True
-        RegularFlag = 0
         ' sendMail calls DoEvents, so the form is locked until it returns.
         Me.Enabled = False
-        rv = sendMail()
+        Dim rv As Int16 = StartSendMail()
         Me.Enabled = True
         ShowSendResult(rv)
     End Sub

@@ -530,8 +530,14 @@ Partial Module Module1
         strMailBody = CheckEmoji(strFixedBody)
         strMailBodyOrg = strMailBody
 
-        Dim rv As Int16
+        ShowSendResult(StartSendMail())
+    End Sub
 
+    ''' <summary>
+    ''' Sends the prepared subject and body with the setting's WHERE mode, showing the progress in
+    ''' FBase, and returns sendMail's result. AutoSendBeginning and FMakeMsg both call it.
+    ''' </summary>
+    Function StartSendMail() As Int16
         If String.IsNullOrEmpty(strWFlag) Then
             strWFlag = 0
         End If
@@ -552,9 +558,8 @@ Partial Module Module1
         FBase.InformationLabel.Size = New System.Drawing.Size(WinSize.Width - 350, 20)
         FBase.ProgressBar1.Visible = True
         RegularFlag = 0
-        rv = sendMail()
-        ShowSendResult(rv)
-    End Sub
+        Return sendMail()
+    End Function
 
     ''' <summary>
     ''' Shows the outcome of sendMail: the counts in FBase.InformationLabel, or the message for its
