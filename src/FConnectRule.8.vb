@@ -35,53 +35,34 @@ Partial Class FConnectRule
             tblName = "[" & tblName & "$]"
         End If
 
+        Dim cn As Common.DbConnection
+        Dim cmd As Common.DbCommand
         If Val(dbFileType.Text) = 40 Or Val(dbFileType.Text) = 50 Then
             'ODBC (MySQL, PostgreSQL)
-            Dim cn As New Odbc.OdbcConnection()
-            Dim cmd As Odbc.OdbcCommand
-            Dim rs As Odbc.OdbcDataReader
-            Try
-                Call setdefConnectionString()
-                cn.ConnectionString = strCnString
-                cn.Open()
-                cmd = New Odbc.OdbcCommand("SELECT * FROM " & tblName, cn)
-                rs = cmd.ExecuteReader
-                For i = 0 To rs.FieldCount - 1
-                    FieldNames.Add(rs.GetName(i))
-                Next
-                rs.Close()
-            Catch ex As Exception
-                MessageBox.Show("フィールド名一覧取得時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Exit Sub
-            Finally
-                If cn IsNot Nothing Then
-                    cn.Close()
-                End If
-            End Try
+            cn = New Odbc.OdbcConnection()
+            cmd = New Odbc.OdbcCommand()
         Else
             'OLE DB (Access, Excel, SQL Server, Oracle)
-            Dim cn As New OleDbConnection()
-            Dim cmd As OleDbCommand
-            Dim rs As OleDbDataReader
-            Try
-                Call setdefConnectionString()
-                cn.ConnectionString = strCnString
-                cn.Open()
-                cmd = New OleDbCommand("SELECT * FROM " & tblName, cn)
-                rs = cmd.ExecuteReader
-                For i = 0 To rs.FieldCount - 1
-                    FieldNames.Add(rs.GetName(i))
-                Next
-                rs.Close()
-            Catch ex As Exception
-                MessageBox.Show("フィールド名一覧取得時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Exit Sub
-            Finally
-                If cn IsNot Nothing Then
-                    cn.Close()
-                End If
-            End Try
+            cn = New OleDbConnection()
+            cmd = New OleDbCommand()
         End If
+        Try
+            Call setdefConnectionString()
+            cn.ConnectionString = strCnString
+            cn.Open()
+            cmd.Connection = cn
+            cmd.CommandText = "SELECT * FROM " & tblName
+            Dim rs As Common.DbDataReader = cmd.ExecuteReader
+            For i = 0 To rs.FieldCount - 1
+                FieldNames.Add(rs.GetName(i))
+            Next
+            rs.Close()
+        Catch ex As Exception
+            MessageBox.Show("フィールド名一覧取得時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        Finally
+            cn.Close()
+        End Try
 
         ' The choices are saved before the lists are replaced and put back afterwards. setFieldData
         ' and setFieldText cover the mapping and insertion-word combos; the others are kept here.
