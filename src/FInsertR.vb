@@ -1,24 +1,17 @@
+''' <summary>
+''' FMakeMsgR's insertion-word picker: FInsert's list of the loaded setting's insertion fields,
+''' inserting into the reserved mail and closing.
+''' </summary>
 Friend Class FInsertR
-    Inherits System.Windows.Forms.Form
+    Inherits FInsert
 
-    '挿入文字の一覧を作成する
-    Private Sub FInsertR_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
-        Dim marks As String = "①②③④⑤⑥⑦⑧⑨⑩⑪⑫⑬⑭⑮⑯⑰⑱⑲⑳"
-        InsertList.Items.Clear()
-        For i As Short = 0 To InsertMax
-            ' 先頭2文字が挿入文字、その後ろに送信設定の挿入フィールド名
-            InsertList.Items.Add("\" & marks.Substring(i, 1) & "  " & refiStr(i))
-        Next
-    End Sub
+    Protected Overrides Function FieldName(ByVal i As Short) As String
+        Return refiStr(i)
+    End Function
 
     '選択された挿入文字を予約メールに挿入する
-    Private Sub InsertButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertButton.Click, InsertList.DoubleClick
-        If InsertList.SelectedIndex = -1 Then Exit Sub
-        FMakeMsgR.InsertPlace(InsertList.Text.Substring(0, 2))
-        Me.Close()
-    End Sub
-
-    Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+    Protected Overrides Sub InsertWord(ByVal InsertMOJI As String)
+        FMakeMsgR.InsertPlace(InsertMOJI)
         Me.Close()
     End Sub
 
