@@ -30,8 +30,7 @@ Partial Friend Class FMakeMsg
         ecnt = 0
         strMailSubject = CheckEmoji(MailSubject.Text)
         strMailSubjectORG = strMailSubject
-        ' A TextBox under Mono ends typed lines with LF only. The mail is built on CRLF lines.
-        strMailBody = CheckEmoji(MailBody.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf))
+        strMailBody = CheckEmoji(MailBody.Text)
         strMailBodyOrg = strMailBody
 
         ' sendMail calls DoEvents, so the form is locked until it returns.
@@ -50,7 +49,7 @@ Partial Friend Class FMakeMsg
             intSendMode = 0
         End If
         strMailSubjectORG = MailSubject.Text
-        strMailMessageORG = MailBody.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
+        strMailMessageORG = MailBody.Text
         ' SendBeginningPre sets strMailSubject only when its checks pass or the user goes on.
         strMailSubject = Nothing
         SendBeginningPre(strMailSubjectORG, strMailMessageORG)

@@ -82,10 +82,9 @@ Partial Module Module1
         Try
 
             Dim strArr() As String
-            ' Lines are split on CR, and a leading LF is trimmed from each piece. Both CRLF and
-            ' bare CR endings therefore give one piece per line, and each line is rewritten with
-            ' CRLF.
-            strArr = strTextData.Split(ControlChars.Cr)
+            ' CRLF, bare CR and bare LF (a TextBox under Mono) each end one line, and each line is
+            ' rewritten with CRLF.
+            strArr = strTextData.Split({vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
 
             Dim intCnt As Long = 0
             Dim intLineLen As Long = 0

@@ -42,7 +42,9 @@ Public Class ScheduleTests
         Dim srv As New MailServer()
         Dim f = UiHost.MainWindow()
         Dim name = Setting("sched-due-", srv)
-        TestData.Exec(Rsv, "INSERT INTO MailData (NicName, Subject, BodyMessage, Attach1, Attach2, Attach3) VALUES (?, 'Reserved subject', 'Reserved body', '', '', '')", name)
+        ' A body and a signature as FMakeMsgR stores them from Mono's TextBox: lines ended by LF.
+        Dim body = "Reserved body: thank you for your order of the spring collection." & vbLf & "It ships tomorrow." & vbLf & vbLf & "The Shop" & vbLf & "Tel 03-1111-2222"
+        TestData.Exec(Rsv, "INSERT INTO MailData (NicName, Subject, BodyMessage, Attach1, Attach2, Attach3) VALUES (?, 'Reserved subject', ?, '', '', '')", name, body)
         Dim due = Minute(-1)
         Reserve(name, due, "通常", 0, "")
         Reserve(name, due.AddMinutes(-1), "リピート", 1, "日")
@@ -50,7 +52,7 @@ Public Class ScheduleTests
         Tick(f)
 
         Assert.Equal(New String() {"a@example.test", "a@example.test", "b@example.test", "b@example.test"}, srv.Mails.SelectMany(Function(m) m.Rcpt).OrderBy(Function(r) r).ToArray())
-        Assert.Contains("Reserved body", srv.Mails(0).Data)
+        Assert.Contains(vbCrLf & vbCrLf & body.Replace(vbLf, vbCrLf) & vbCrLf, srv.Mails(0).Data)
         Dim rs = Rows(name)
         Assert.Equal("終了", rs.Single(Function(r) r("rsvMode") = "通常")("rsvState"))
         Dim repeat = rs.Single(Function(r) r("rsvMode") = "リピート")
