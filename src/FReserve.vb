@@ -40,7 +40,7 @@ Friend Class FReserve
         For Each row As DataRow In dtSetRsv.Tables("rsvTimeTable").Rows
             Dim item As New ListViewItem(String.Format("{0:yyyy/MM/dd HH:mm}", row("rsvTime")))
             item.SubItems.Add(row("rsvSetupName").ToString())
-            If row("rsvMailClass") = 0 Then
+            If Val(row("rsvMailClass").ToString()) = 0 Then
                 item.SubItems.Add(row("rsvMailName").ToString())
             Else
                 item.SubItems.Add("固定文面")
@@ -65,7 +65,7 @@ Friend Class FReserve
         Dim row As DataRow = dtSetRsv.Tables("rsvTimeTable").Rows(ReserveList.SelectedIndices(0))
 
         SetupName.SelectedIndex = SetupName.Items.IndexOf(row("rsvSetupName").ToString())
-        If row("rsvMailClass") = 0 Then
+        If Val(row("rsvMailClass").ToString()) = 0 Then
             MailClassData.Checked = True
             MailName.SelectedIndex = MailName.Items.IndexOf(row("rsvMailName").ToString())
         Else

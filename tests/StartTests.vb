@@ -7,10 +7,14 @@ Public Class StartTests
     <Fact>
     Public Sub StartCopiesDataFilesUpdatesThemAndReadsSchedule()
         UiHost.Messages.Clear()
-        UiHost.MainWindow()
+        Dim f = UiHost.MainWindow()
         For Each n In {"regPRO.nbs", "rsvPRO.nbs", "logPRO.nbs"}
             Assert.True(IO.File.Exists(IO.Path.Combine(TestData.DataFolder(), n)), n)
         Next
+        ' A reservation of a version whose TimeTable had no rsvMailClass yet; the update adds it empty.
+        Dim rsv = IO.Path.Combine(TestData.DataFolder(), "rsvPRO.nbs")
+        TestData.Exec(rsv, "ALTER TABLE TimeTable DROP COLUMN rsvMailClass")
+        TestData.Exec(rsv, "INSERT INTO TimeTable (rsvTime, rsvSetupName, rsvMailName, rsvState, rsvMode, rsvInterval, rsvImportance) VALUES (?, 'old', 'old-text', '予約', '通常', 0, '標準')", Now.AddDays(1))
         UiHost.Run(Sub()
                        ' The upgrade passes run again on files that already hold their columns.
                        Module1.UpdateRsvFile()
@@ -18,6 +22,18 @@ Public Class StartTests
                        Module1.getReserveDataSet()
                        Assert.True(Module1.dtSetRsv.Tables("rsvTimeTable").Columns.Contains("tmpInterval"))
                    End Sub)
+        Dim listed = ""
+        UiHost.OnDialog = Sub(d)
+                              If TypeOf d Is FReserve Then listed = String.Join(",", CType(d, FReserve).ReserveList.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text))
+                              d.Close()
+                          End Sub
+        Try
+            UiHost.Run(Sub() f.mnuReserve.PerformClick())
+        Finally
+            UiHost.OnDialog = Nothing
+            TestData.Exec(rsv, "DELETE FROM TimeTable WHERE rsvSetupName='old'")
+        End Try
+        Assert.Contains("old-text", listed)
         Assert.False(UiHost.Said("エラー"), String.Join(vbLf, UiHost.Messages))
     End Sub
 

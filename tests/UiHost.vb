@@ -76,6 +76,9 @@ Friend Module UiHost
                     host.BeginInvoke(New Action(Sub()
                                                     Try
                                                         act(f)
+                                                    Catch ex As Exception
+                                                        ' Noted, so that the message loop goes on and the test sees it.
+                                                        Messages.Add(ex.ToString())
                                                     Finally
                                                         acting.Remove(f)
                                                     End Try
