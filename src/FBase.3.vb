@@ -305,7 +305,7 @@ Partial Friend Class FBase
             SearchKey.Text = ""
             SearchColumn2.Text = ""
             SearchKey2.Text = ""
-            SearchJoin.Text = ""
+            SearchJoin.SelectedIndex = -1
             ShowAllButton.Visible = True
             InformationLabel.Visible = True
 

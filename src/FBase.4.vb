@@ -202,7 +202,7 @@ Partial Friend Class FBase
         SearchKey.Text = ""
         SearchColumn2.Text = ""
         SearchKey2.Text = ""
-        SearchJoin.Text = ""
+        SearchJoin.SelectedIndex = -1
 
         TimerOffMe()
 

@@ -240,7 +240,11 @@ Partial Class FConnectRule
     Private Sub SMTPPort_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SMTPPort.TextChanged, POP3Port.TextChanged
         Dim txt As TextBox = sender
         Dim strPort As String = System.Text.RegularExpressions.Regex.Replace(txt.Text, "[^0-9]", "")
-        If txt.Text <> strPort Then txt.Text = strPort
+        If txt.Text = strPort Then Exit Sub
+        '落とした文字の分だけカーソルを戻す（Text を入れ直すとカーソルが先頭へ移るため）
+        Dim intCaret As Integer = txt.SelectionStart - (txt.Text.Length - strPort.Length)
+        txt.Text = strPort
+        txt.SelectionStart = Math.Max(intCaret, 0)
     End Sub
 
     'SMTP over SSL の既定ポートは465

@@ -567,9 +567,10 @@ Partial Module Module1
     ''' </summary>
     Sub ShowSendResult(ByVal rv As Int16)
         Select Case rv
-            Case 0
-                ' With no successful and no failed sends, InsertERR tells an empty recipient
-                ' selection apart from an insert field that has no value.
+            Case 0, 290
+                ' 290 is a run in which no row was sent. With no successful and no failed sends,
+                ' InsertERR tells an empty recipient selection apart from an insert field that has
+                ' no value.
                 If rtnOK = 0 And rtnERR = 0 Then
                     If InsertERR = 0 Then
                         MessageBox.Show("送信先が1件も選択されていません。" & vbCrLf & "送信先一覧のSENDCHECKが選択されているか確認してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -116,6 +116,41 @@ Public Class GridTests
     End Sub
 
     <Fact>
+    Public Sub ShowAllAndChoosingASettingEmptyTheJoinBox()
+        Dim f = UiHost.MainWindow()
+        Dim mdb = MemberFile(f)
+        UiHost.Run(Sub()
+                       f.SearchJoin.SelectedItem = "OR"
+                       f.ShowAllButton.PerformClick()
+                       Search(f, "NAME", "Hana")
+                       Assert.Equal("2", Shown(f))
+                       f.SearchJoin.SelectedItem = "OR"
+                   End Sub)
+        ShowSetting(f, 0, mdb, "")
+        UiHost.Run(Sub()
+                       Search(f, "NAME", "Jiro")
+                       Assert.Equal("3", Shown(f))
+                   End Sub)
+        Assert.Empty(UiHost.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AValueTypedInTheNewRowIsAddedToTheTable()
+        Dim f = UiHost.MainWindow()
+        Dim mdb = MemberFile(f)
+        ' The row that the grid adds for a value typed in its new row, then the value committed to its
+        ' cell; Mono's own grid fails between the two (see the README).
+        UiHost.Run(Sub()
+                       Dim t = CType(f.DataGridView1.DataSource, DataTable)
+                       t.Rows.Add(t.NewRow())
+                       f.DataGridView1.Rows(4).Cells("EMAIL").Value = "saburo@example.test"
+                   End Sub)
+        UiHost.Run(Sub() Assert.Equal("1,2,3,4,5", String.Join(",", CType(f.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("ID").ToString()))))
+        Assert.Equal("saburo@example.test", TestData.Query(mdb, "SELECT email FROM Members WHERE ID=5").Rows(0)(0))
+        Assert.Empty(UiHost.Messages)
+    End Sub
+
+    <Fact>
     Public Sub EmptySearchKeyIsRefused()
         Dim f = UiHost.MainWindow()
         MemberFile(f)

@@ -102,6 +102,14 @@ Public Class SendTests
     End Sub
 
     <Fact>
+    Public Sub ASendWithNoMemberTickedSaysSo()
+        Dim srv As New MailServer()
+        Compose(Setting(srv, "", "a@example.test,A,CoA,0").Name, "件名", "本文")
+        Assert.True(UiHost.Said("送信先が1件も選択されていません"), String.Join(vbLf, UiHost.Messages))
+        Assert.Empty(srv.Mails)
+    End Sub
+
+    <Fact>
     Public Sub PreviewShowsTheFirstRecipientAndAttachmentsReachTheMail()
         Dim srv As New MailServer()
         UiHost.MainWindow()

@@ -87,6 +87,28 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ALetterTypedInThePortIsDroppedWhereItWasTyped()
+        Dim f = UiHost.MainWindow()
+        Dim name = "settings-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim srv As New MailServer()
+        UiHost.Run(Sub()
+                       UiHost.Messages.Clear()
+                       TestData.AddSetting(name, TestData.MemberFile("taro@example.test,Taro,Pelvolor"), srv)
+                       getSelectRuleItem()
+                   End Sub)
+        OpenSetting(f, name, Sub(d)
+                                 d.SMTPPort.Text = ""
+                                 For Each c In "35x25"
+                                     d.SMTPPort.SelectedText = c
+                                 Next
+                                 d.CloseButton.PerformClick()
+                             End Sub)
+        Dim rows = TestData.Query(Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "SELECT SMTPPort FROM ConnectRule WHERE NicName = '" & name & "'")
+        Assert.Equal("3525", rows.Rows(0)(0).ToString())
+        Assert.Empty(UiHost.Messages)
+    End Sub
+
+    <Fact>
     Public Sub ANameThatAnotherSettingHasIsRefused()
         Dim f = UiHost.MainWindow()
         Dim member = TestData.MemberFile("taro@example.test,Taro,Pelvolor")
