@@ -92,8 +92,6 @@ Partial Module Module1
 
             For Each strLine In strArr
 
-                strLine = strLine.TrimStart(ControlChars.Lf)
-
                 Dim sjis As System.Text.Encoding
 
                 sjis = System.Text.Encoding.GetEncoding("Shift_JIS")
