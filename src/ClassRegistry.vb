@@ -492,9 +492,11 @@ Module ClassRegistry
         Try
             Dim baseK As RegistryKey = Registry.CurrentUser.OpenSubKey(regKey)
             getVersionValue = baseK.GetValue("Version")
+            baseK.Close()
 
         Catch ex As NullReferenceException
             Dim baseK As RegistryKey = Registry.CurrentUser.CreateSubKey(regKey)
+            baseK.Close()
             getVersionValue = ""
 
         End Try
@@ -685,9 +687,12 @@ Module ClassRegistry
         Dim regKey As String = conRegKeySetting
         Try
             Dim baseK As RegistryKey = Registry.CurrentUser.OpenSubKey(regKey)
-            Return baseK.GetValue("WindowPos")
+            Dim strPos As String = baseK.GetValue("WindowPos")
+            baseK.Close()
+            Return strPos
         Catch ex As NullReferenceException
             Dim baseK As RegistryKey = Registry.CurrentUser.CreateSubKey(regKey)
+            baseK.Close()
             Return "2,-4,-4,1288,778"
         End Try
     End Function
@@ -755,9 +760,12 @@ Module ClassRegistry
         Try
             Dim baseK As RegistryKey = Registry.CurrentUser.OpenSubKey(regKey)
 
-            Return CType(baseK.GetValue("SystemFile"), Short)
+            Dim sType As Short = CType(baseK.GetValue("SystemFile"), Short)
+            baseK.Close()
+            Return sType
         Catch ex As NullReferenceException
             Dim baseK As RegistryKey = Registry.CurrentUser.CreateSubKey(regKey)
+            baseK.Close()
 
             Return 0
         End Try
