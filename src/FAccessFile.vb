@@ -437,6 +437,7 @@ Friend Class FAccessFile
         Catch ex As Exception
             MessageBox.Show("空文字列の許可時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            If Not Catalog Is Nothing AndAlso Not Catalog.ActiveConnection Is Nothing Then Catalog.ActiveConnection.Close()
             Catalog = Nothing
             Column = Nothing
         End Try

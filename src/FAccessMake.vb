@@ -60,8 +60,9 @@ Friend Class FAccessMake
 		
 		sqlText = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dataFile & ";;Jet OLEDB:Engine Type=6;"
 		
+		Dim catalog As Catalog = Nothing
 		Try
-			Dim catalog As Catalog = New CatalogClass
+			catalog = New CatalogClass
 			
 			catalog.Create(sqlText)
 			catalog.ActiveConnection = sqlText
@@ -76,6 +77,10 @@ Friend Class FAccessMake
 			MessageBox.Show("Accessファイル作成時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			
 		Finally
+			
+			If catalog IsNot Nothing AndAlso catalog.ActiveConnection IsNot Nothing Then
+				catalog.ActiveConnection.Close()
+			End If
 			
 			' Finally runs whether or not creation failed, so the selection dialog always opens
 			' with these values. This form closes first, and this handler does not return until

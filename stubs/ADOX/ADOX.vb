@@ -28,10 +28,12 @@ Namespace Global.ADOX
     Public Class Catalog
         Private _connection As String
 
-        ' Only a connection string is assigned.
+        ' Only a connection string is assigned. It is read back as a connection, as ADO gives one; the
+        ' stand-in keeps no file open between calls, so that connection's Close has nothing to release.
         Public Property ActiveConnection As Object
             Get
-                Return _connection
+                If _connection Is Nothing Then Return Nothing
+                Return New OleDbConnection(_connection)
             End Get
             Set(ByVal value As Object)
                 _connection = CStr(value)
