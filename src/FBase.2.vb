@@ -55,7 +55,7 @@ Partial Class FBase
                 strCommonAppDataPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Pelvolor\" & _AssemblyName
 
                 Dim MS_SYS As String
-                MS_SYS = Environment.UserName & "\AppData\Local\VisualStore\Program Files\BitMailPRO9"
+                MS_SYS = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\VisualStore\Program Files\BitMailPRO9"
 
                 If Not System.IO.Directory.Exists(strAppDataPath) Then
                     System.IO.Directory.CreateDirectory(strAppDataPath & "\")
