@@ -42,7 +42,8 @@ Partial Friend Class FBase
             Select Case sColumnName.ToUpper
                 Case "ID"
                     ' Leaving here still runs the Finally block that closes the connection, but
-                    ' skips the grid reload and the cursor reset at the end.
+                    ' skips the grid reload, so the cursor is reset here.
+                    Me.Cursor = Cursors.Default
                     Exit Sub 'ID値の追加は禁止
                 Case "SENDCHECK"
                     sCName = refSendCheck
@@ -139,11 +140,17 @@ Partial Friend Class FBase
             'レコード追加後の判定
             If lngCngValue = lngNowValue Then
                 'ADDしたにも関わらずレコード数が同じということは数値設定が文字として解釈されている為もう一度UPDATEする(3月3日)
-                ocmd.CommandText = "UPDATE " & refTableName & " SET " & refIDNo & " = " & lngCngValue + 1 _
+                If cValueType = "System.String" Then
+                    ocmd.CommandText = "UPDATE " & refTableName & " SET " & refIDNo & " = " & lngCngValue + 1 _
                                 & " WHERE " & refIDNo & " IS NULL AND " & sCName & "='" _
                                 & DataGridView1.CurrentCell.Value.ToString.Replace("'", "''") & "'"
+                Else
+                    ocmd.CommandText = "UPDATE " & refTableName & " SET " & refIDNo & " = " & lngCngValue + 1 _
+                                & " WHERE " & refIDNo & " IS NULL AND " & sCName & "=" _
+                                & DataGridView1.CurrentCell.Value.ToString
+                End If
                 ' Every row with a NULL ID and this value receives the same ID. The value is
-                ' compared as quoted text even when it was inserted unquoted.
+                ' compared in the same form in which it was inserted.
                 ocmd.ExecuteNonQuery()
             End If
 
@@ -405,9 +412,10 @@ Partial Friend Class FBase
             SendListControl()
 
         Catch
+            MessageBox.Show("送信設定の読み込みの際にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' Runs on every exit, including the Exit Sub calls above and any error, which is
-            ' caught without a message.
+            ' caught and reported with a message.
             Me.Cursor = Cursors.Default
         End Try
 
