@@ -90,6 +90,8 @@ Partial Friend Class FBase
                                 ' Both end days are included: the range runs from the start of the
                                 ' first key's day to 23:59:59 of the second key's day.
                                 searchQueryTO = SearchColumn.Text & ">=" & "'" & SearchKey.Text & " 00:00:00" & "'" & " AND " & SearchColumn2.Text & "<= " & "'" & SearchKey2.Text & " 23:59:59" & "'"
+                            Case Else
+                                Throw New InvalidOperationException(Col1DataType)
                         End Select
                     End If
 
@@ -146,6 +148,8 @@ Partial Friend Class FBase
                                 searchQueryTO = SearchColumn.Text & ">=" & SearchKey.Text & " AND " & SearchColumn2.Text & "<=" & SearchKey2.Text
                             Case "System.DateTime"
                                 searchQueryTO = SearchColumn.Text & ">=" & "'" & SearchKey.Text & " 00:00:00" & "'" & " AND " & SearchColumn2.Text & "<= " & "'" & SearchKey2.Text & " 23:59:59" & "'"
+                            Case Else
+                                Throw New InvalidOperationException(Col1DataType)
                         End Select
                     End If
 
@@ -252,6 +256,7 @@ Partial Friend Class FBase
             SearchKey2.Enabled = False
             SearchButton.Enabled = True
         Catch Ex As Exception
+            MessageBox.Show(Ex.Message, _AssemblyName, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
         TimerOnMe()
     End Sub
