@@ -105,6 +105,9 @@ Partial Friend Class FConnectRule
         Me.dbFileType.Text = 1
         Me.defTable.Text = ""
         Me.dbPasswd.Text = ""
+        Me.defServerName.Text = ""
+        Me.defDatabaseName.Text = ""
+        Me.dbUserID.Text = ""
         Me.PersonalAttach.CheckState = CheckState.Unchecked
         Me.CTable.Text = ""
         ' Each mapping combo loses its item list as well as its text, so column names from an
