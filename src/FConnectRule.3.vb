@@ -99,7 +99,13 @@ Partial Friend Class FConnectRule
 											   "WHERE TABLE_TYPE = 'BASE TABLE' " & _
 											   "ORDER BY TABLE_TYPE", cn)
 		Dim dt As New DataTable
-		da.Fill(dt)
+		Try
+			da.Fill(dt)
+		Catch ex As Exception
+			MessageBox.Show("テーブル名一覧取得時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Exit Sub
+		End Try
+		CTable.Items.Clear()
 		For Each dr In dt.Rows
 			' Column index 2 of INFORMATION_SCHEMA.TABLES is TABLE_NAME, after TABLE_CATALOG and
 			' TABLE_SCHEMA.
