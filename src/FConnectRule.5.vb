@@ -218,8 +218,9 @@ Partial Friend Class FConnectRule
         TN = defTable.Text
         ST = CTable.Text
         FN = CSendCheck.Text
-        ' Short.Parse throws on an empty or non-numeric file type, and this handler has no Catch.
-        FT = Short.Parse(dbFileType.Text)
+        ' An empty or non-numeric file type gives no type to check against, so the selection is
+        ' left as it is.
+        If Not Short.TryParse(dbFileType.Text, FT) Then Exit Sub
         Module1.dbPassword = dbPasswd.Text
 
         ' Only file types 0 and 1 get the Yes/No check; other types go straight to the
