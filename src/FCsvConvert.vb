@@ -12,6 +12,7 @@ Friend Class FCsvConvert
 	
 	Private Sub DialogOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DialogOpen.Click
 		Dim dialog As New OpenFileDialog()
+		Dim previousFile As String = TargetAccessFile.Text
 		Try
 			'ダイアログボックスのタイトル
 			dialog.Title = "ACCDBファイル選択"
@@ -32,6 +33,8 @@ Friend Class FCsvConvert
 			End If
 			getTargetTableList()
 		Catch ex As System.Exception
+			TargetAccessFile.Text = previousFile
+			System.Windows.Forms.MessageBox.Show("選択されたファイルを開けませんでした。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Stop)
 		Finally
 			dialog.Dispose()
 		End Try
@@ -54,7 +57,8 @@ Friend Class FCsvConvert
 			If CheckFieldType <> 3 Then
 				Call System.Windows.Forms.MessageBox.Show("ID No.フィールドはオートナンバー型フィールドを選択してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Stop)
 				FldID.Text = ""
-				' Leaving here skips NextButtonCheck for the rejected choice.
+				' The Next button is rechecked for the rejected choice before leaving.
+				NextButtonCheck()
 				Exit Sub
 			End If
 		End If
@@ -281,13 +285,14 @@ Friend Class FCsvConvert
 			
 		Catch excep2 As Exception
 			System.Windows.Forms.MessageBox.Show("フィールドの設定中にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+			Exit Sub
 		Finally
 			If DB_ConnectionString_Renamed IsNot Nothing Then
 				DB_ConnectionString_Renamed.Close()
 			End If
 		End Try
-		' This step is reached after the outer error message too, so the mapping dialog opens even
-		' when field setup failed. This form stays open under it, so that its Back returns here.
+		' This step is not reached after the outer error message, so the mapping dialog opens only
+		' when field setup did not fail. This form stays open under it, so that its Back returns here.
 		FCsvFldSet.ShowDialog()
 		
 	End Sub
