@@ -126,14 +126,13 @@ Friend Class FMailList
 
         Dim rsvAccess As New OleDbConnection(setRsvConnectionString())
 
-        rsvAccess.Open()
-
         ' OleDb binds "?" placeholders by position, so the "@nicName" name is not used. Every row
         ' with this NicName is removed, so duplicate names are deleted together.
         rsvAC = New OleDbCommand("DELETE FROM MailData WHERE nicName=?", rsvAccess)
         rsvAC.Parameters.AddWithValue("@nicName", targetMail)
 
         Try
+            rsvAccess.Open()
             rsvAC.ExecuteNonQuery()
             ' The same command is reused to reload the list, so the DELETE parameter must be
             ' cleared first because the SELECT has no placeholder.
