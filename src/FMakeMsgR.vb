@@ -34,10 +34,11 @@ Partial Friend Class FMakeMsgR
                 End If
             End If
         Catch ex As Exception
-
+            FileClose(1)
+            MessageBox.Show("テキスト読込み時にエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         dlg.Dispose()
-		' Any error is swallowed above, so this line always runs and the wait cursor is always
+		' Any error is caught above, so this line always runs and the wait cursor is always
 		' reset.
 		Me.Cursor = Cursors.Default '素のカーソル
 	End Function
@@ -46,7 +47,7 @@ Partial Friend Class FMakeMsgR
         Dim s As New SaveFileDialog()
 		Dim buf As String
 		s.Title = "送信文保存"
-		s.InitialDirectory = Application.ExecutablePath
+		s.InitialDirectory = Application.StartupPath
 		s.FileName = ""
 		s.Filter = "テキスト ファイル|*.txt;*.log|すべてのファイル|*.*" 'ファイルの種類
 		s.FilterIndex = 1
@@ -57,9 +58,14 @@ Partial Friend Class FMakeMsgR
                 ' Leading and trailing whitespace of the whole body is dropped, and PrintLine adds
                 ' one line end after it.
                 buf = RTrim(RsvMailBody.Text)
-                FileOpen(1, s.FileName, OpenMode.Output)
-                PrintLine(1, Trim(buf))
-                FileClose(1)
+                Try
+                    FileOpen(1, s.FileName, OpenMode.Output)
+                    PrintLine(1, Trim(buf))
+                    FileClose(1)
+                Catch ex As Exception
+                    FileClose(1)
+                    MessageBox.Show("テキスト保存時にエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
             End If
         End If
         s.Dispose()
@@ -125,14 +131,14 @@ Partial Friend Class FMakeMsgR
             ''メールリストをクリア
             FMailList.MailList.Items.Clear()
             While dr.Read
-                If IsDBNull(dr("NicName").ToString()) Then
+                If IsDBNull(dr("NicName")) Then
                 Else
                     FMailList.MailList.Items.Add(dr("NicName").ToString())
                 End If
             End While
             dr.Close()
         Catch ex As Exception
-
+            MessageBox.Show("メールリスト読込み時にエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If Not connectDB Is Nothing Then
                 connectDB.Close()
