@@ -5,7 +5,8 @@ Imports System.Data.OleDb
 Friend Class FSign
     Inherits System.Windows.Forms.Form
     Private Sub FSign_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' This runs on every close, including the window's close box, which skips getSignList.
+        ' This runs on every close, including the window's close box, so the list is refilled here.
+        getSignList()
         TimerOn()
     End Sub
 
@@ -29,7 +30,7 @@ Friend Class FSign
                 Coms.Parameters.AddWithValue("@SignetureName", targetSign)
 
                 Dim DR As OleDbDataReader = Coms.ExecuteReader()
-                ' The list is refilled by getSignList only when OK or Cancel is pressed.
+                ' The list is refilled by getSignList when this form closes.
                 FSignList.SignList.Items.Clear()
                 ' If several rows share the name, the last one read wins. If none match, the three
                 ' boxes keep their empty defaults.
@@ -73,7 +74,7 @@ Friend Class FSign
             Dim DR As OleDbDataReader = Coms.ExecuteReader()
             FSignList.SignList.Items.Clear()
             While DR.Read()
-                If IsDBNull(DR.Item("SignetureName").ToString) Then
+                If IsDBNull(DR.Item("SignetureName")) Then
                 Else
                     FSignList.SignList.Items.Add(DR.Item("SignetureName").ToString)
                 End If
@@ -108,8 +109,8 @@ Friend Class FSign
             'INSERT
             'データベースへの格納
             Dim Cn As New OleDbConnection(setRegConnectionString)
-            Cn.Open()
             Try
+                Cn.Open()
 
                 Dim Coms As New OleDbCommand("INSERT INTO Signeture (SignetureName, SignetureText) VALUES (?, ?)", Cn)
                 Coms.Parameters.AddWithValue("@SignetureName", sigName.Text)
@@ -120,14 +121,15 @@ Friend Class FSign
 
             Catch excep As Exception
                     MessageBox.Show("署名登録の際にエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             Finally
                 Cn.Close()
             End Try
         Else
             'UPDATE
             Dim Cn As New OleDbConnection(setRegConnectionString)
-            Cn.Open()
             Try
+                Cn.Open()
 
                 ' OLE DB binds parameters by position, not by name, so they must be added in the
                 ' same order as the ? placeholders: name, text, ID.
@@ -140,6 +142,7 @@ Friend Class FSign
 
             Catch excep As Exception
                     MessageBox.Show("署名登録の際にエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             Finally
                 Cn.Close()
             End Try
