@@ -38,7 +38,7 @@ Friend Class FSignList
             '処理
             SignList.Items.Clear()
             While dr.Read()
-                If IsDBNull(dr("SignetureName").ToString()) Then
+                If IsDBNull(dr("SignetureName")) Then
                 Else
                     SignList.Items.Add(dr("SignetureName").ToString())
                 End If
@@ -80,7 +80,8 @@ Friend Class FSignList
             FSign.ShowDialog()
 
         Catch ex As Exception
-
+            MessageBox.Show("署名画面を開く際にエラーが発生しました。", _AssemblyName, _
+                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -101,7 +102,8 @@ Friend Class FSignList
             FSign.ShowDialog()
 
         Catch ex As Exception
-
+            MessageBox.Show("署名画面を開く際にエラーが発生しました。", _AssemblyName, _
+                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -118,14 +120,14 @@ Friend Class FSignList
         Dim cn As OleDbConnection
         Dim cm As OleDbCommand
 
-        cn = New OleDbConnection(setRegConnectionString)
-        cn.Open()
-        ' OLE DB binds "?" placeholders by position, not by name, so the parameter name is only a
-        ' label. Every row with this name is deleted, so duplicate names are removed together.
-        cm = New OleDbCommand("DELETE FROM Signeture WHERE SignetureName=?", cn)
-        cm.Parameters.AddWithValue("@SignetureName", targetSign)
-
         Try
+
+            cn = New OleDbConnection(setRegConnectionString)
+            cn.Open()
+            ' OLE DB binds "?" placeholders by position, not by name, so the parameter name is only a
+            ' label. Every row with this name is deleted, so duplicate names are removed together.
+            cm = New OleDbCommand("DELETE FROM Signeture WHERE SignetureName=?", cn)
+            cm.Parameters.AddWithValue("@SignetureName", targetSign)
 
             cm.ExecuteNonQuery()
 
@@ -139,7 +141,7 @@ Friend Class FSignList
             '処理
             SignList.Items.Clear()
             While dr.Read()
-                If IsDBNull(dr("SignetureName").ToString()) Then
+                If IsDBNull(dr("SignetureName")) Then
                 Else
                     SignList.Items.Add(dr("SignetureName").ToString())
                 End If
@@ -174,7 +176,8 @@ Friend Class FSignList
             FSign.ShowDialog()
 
         Catch ex As Exception
-
+            MessageBox.Show("署名画面を開く際にエラーが発生しました。", _AssemblyName, _
+                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -194,7 +197,8 @@ Friend Class FSignList
             FSign.ShowDialog()
 
         Catch ex As Exception
-
+            MessageBox.Show("署名画面を開く際にエラーが発生しました。", _AssemblyName, _
+                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
