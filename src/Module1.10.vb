@@ -331,7 +331,7 @@ Partial Module Module1
 
                         Next
 
-                        callCnt = 1
+                        If w IsNot Nothing Then callCnt = 1
 
                         '通常の文字列
                     Else
@@ -694,6 +694,7 @@ Partial Module Module1
                     strTarget = strTarget.Replace(CStr(ch), "{@}EMOJI_" & wCnt & "{@}")
 
                     wCnt = wCnt + 1
+                    ecnt = wCnt
 
                 End If
 
@@ -707,8 +708,8 @@ Partial Module Module1
 
         Catch ex As Exception
 
-            ' On any error, strTarget comes back with the markers already inserted, but ecnt keeps
-            ' its old value, so the next call hands out those same slots again.
+            ' On any error, strTarget comes back with the markers already inserted, and ecnt
+            ' already counts the slots those markers use.
             Return strTarget
 
         Finally
