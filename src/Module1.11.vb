@@ -207,8 +207,8 @@ Partial Module Module1
                 ' DateTime.Now is local time, and the "r" format does not convert it; it only
                 ' appends the literal "GMT". Replacing that text with the local offset makes the
                 ' label match the time. In a +09:00 zone "...10:30:00 GMT" becomes "...10:30:00
-                ' +0900". "zz" gives whole hours only, and "00" is always used as the minutes.
-                strMailMessage &= "Date: " & strDt.Replace("GMT", utc.ToString("zz") & "00") & vbCrLf
+                ' +0900". The offset is "zzz" with its colon removed, so its minutes are kept.
+                strMailMessage &= "Date: " & strDt.Replace("GMT", utc.ToString("zzz").Replace(":", "")) & vbCrLf
 
                 ' 通常メール
                 If intAttachFileFlag = 0 Then
