@@ -615,12 +615,12 @@ Partial Module Module1
                             strMailMessage &= "Content-Transfer-Encoding: " & CTEncoding & vbCrLf & vbCrLf
                             ' When a member number, an imported user block or merge fields apply,
                             ' the HTML is reassembled so that Mdummy and Mbody2 sit between
-                            ' strMailBodyPart(0) and the merged strMailBodyPart(1). Otherwise
-                            ' strMailBody is used whole.
+                            ' strMailBodyPart(0) and the merged strMailBodyPart(1). Otherwise the
+                            ' two parts are used as stored, since strMailBodyPart(2) follows.
                             If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                 strMailMessage &= UCtoCharaCode(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1)) & vbCrLf
                             Else
-                                strMailMessage &= UCtoCharaCode(strMailBody) & vbCrLf
+                                strMailMessage &= UCtoCharaCode(strMailBodyPart(0) & strMailBodyPart(1)) & vbCrLf
                             End If
                             ' strMailBodyPart(2) is appended in both cases and skips
                             ' UCtoCharaCode, so it must already be in the target form.
@@ -689,7 +689,7 @@ Partial Module Module1
                                 If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                     strMailMessage &= SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1) & vbCrLf
                                 Else
-                                    strMailMessage &= SetEmoji(strMailBody, 1) & vbCrLf
+                                    strMailMessage &= SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1) & vbCrLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbCrLf
                                 strMailMessage &= "--" & Boundary1 & "--" & vbCrLf
@@ -751,7 +751,7 @@ Partial Module Module1
                                 If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                     strMailMessage &= SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1) & vbCrLf
                                 Else
-                                    strMailMessage &= SetEmoji(strMailBody, 1) & vbCrLf
+                                    strMailMessage &= SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1) & vbCrLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbCrLf
                                 strMailMessage &= "--" & Boundary1 & "--" & vbCrLf
@@ -810,7 +810,7 @@ Partial Module Module1
                                 If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                     strMailMessage &= SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1) & vbCrLf
                                 Else
-                                    strMailMessage &= SetEmoji(strMailBody, 1) & vbCrLf
+                                    strMailMessage &= SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1) & vbCrLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbCrLf
                                 strMailMessage &= "--" & Boundary1 & "--" & vbCrLf
@@ -873,7 +873,7 @@ Partial Module Module1
                                     ' Swapping the calls changes what SetEmoji receives.
                                     strMailMessage &= UCtoCharaCode(SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1)) & vbCrLf
                                 Else
-                                    strMailMessage &= UCtoCharaCode(SetEmoji(strMailBody, 1)) & vbCrLf
+                                    strMailMessage &= UCtoCharaCode(SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1)) & vbCrLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbCrLf
                                 strMailMessage &= "--" & Boundary1 & "--" & vbCrLf
@@ -1275,7 +1275,7 @@ Partial Module Module1
                             If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                 strMailMessage &= UCtoCharaCode(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1)) & vbCrLf
                             Else
-                                strMailMessage &= UCtoCharaCode(strMailBody) & vbCrLf
+                                strMailMessage &= UCtoCharaCode(strMailBodyPart(0) & strMailBodyPart(1)) & vbCrLf
                             End If
                             ' The two trailing CRLFs come before the inner closing delimiter,
                             ' which is written once after all branches.
@@ -1336,7 +1336,7 @@ Partial Module Module1
                                 If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                     strMailMessage &= SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1) & vbCrLf
                                 Else
-                                    strMailMessage &= SetEmoji(strMailBody, 1) & vbCrLf
+                                    strMailMessage &= SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1) & vbCrLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbCrLf & vbCrLf
                             ElseIf strToAddress.EndsWith("@softbank.ne.jp") Or strToAddress.EndsWith("@i.softbank.jp") Or strToAddress.EndsWith("@disney.ne.jp") Then
@@ -1395,7 +1395,7 @@ Partial Module Module1
                                 If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                     strMailMessage &= SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1) & vbLf
                                 Else
-                                    strMailMessage &= SetEmoji(strMailBody, 1) & vbLf
+                                    strMailMessage &= SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1) & vbLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbLf & vbLf
                             ElseIf strToAddress.EndsWith("@willcom.com") Or strToAddress.EndsWith("@pdx.ne.jp") Or strToAddress.EndsWith(".pdx.ne.jp") Then
@@ -1452,7 +1452,7 @@ Partial Module Module1
                                 If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                     strMailMessage &= SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1) & vbCrLf
                                 Else
-                                    strMailMessage &= SetEmoji(strMailBody, 1) & vbCrLf
+                                    strMailMessage &= SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1) & vbCrLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbCrLf & vbCrLf
                             Else
@@ -1513,7 +1513,7 @@ Partial Module Module1
                                 If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                                     strMailMessage &= UCtoCharaCode(SetEmoji(strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1), 1)) & vbCrLf
                                 Else
-                                    strMailMessage &= UCtoCharaCode(SetEmoji(strMailBody, 1)) & vbCrLf
+                                    strMailMessage &= UCtoCharaCode(SetEmoji(strMailBodyPart(0) & strMailBodyPart(1), 1)) & vbCrLf
                                 End If
                                 strMailMessage &= SetEmoji(strMailBodyPart(2), 1) & vbCrLf & vbCrLf
                             End If ' 絵文字処理
@@ -1607,7 +1607,7 @@ Partial Module Module1
                     If sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0 Then
                         strMailMessage = strMailBodyPart(0) & Mdummy & Mbody2 & strMailBodyPart(1)
                     Else
-                        strMailMessage = strMailBody
+                        strMailMessage = strMailBodyPart(0) & strMailBodyPart(1)
                     End If
                     ' 絵文字処理
                     If ecnt = 0 Then

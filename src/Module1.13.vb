@@ -9,17 +9,18 @@ Imports Google.Apis.Util.Store
 Partial Module Module1
 
     Public Function GetMime(ByRef fileName As String) As String
-        ' Only the first three characters after the last dot are compared. "photo.jpeg" compares
-        ' "jpe" and gets application/octet-stream. With no dot, the first three characters of the
-        ' whole name are used.
-        Dim extension As String = LCase(Mid(fileName, InStrRev(fileName, ".") + 1, 3))
+        ' All characters after the last dot are compared, so "photo.jpeg" compares "jpeg".
+        ' With no dot, the whole name is used.
+        Dim extension As String = LCase(Mid(fileName, InStrRev(fileName, ".") + 1))
         Select Case extension
             Case "bmp" : Return "image/x-bmp"
-            Case "jpg" : Return "image/jpeg"
+            Case "jpg", "jpeg" : Return "image/jpeg"
             Case "gif" : Return "image/gif"
             Case "ico" : Return "image/x-icon"
             Case "xls" : Return "application/vnd.ms-excel"
             Case "doc" : Return "application/msword"
+            Case "xlsx" : Return "application/vnd.openxmlformats-officedocument.spreadsheetml.sheet"
+            Case "docx" : Return "application/vnd.openxmlformats-officedocument.wordprocessingml.document"
             Case "pdf" : Return "application/pdf"
             Case "txt" : Return "text/plain"
             Case "csv" : Return "application/vnd.ms-excel"
@@ -32,7 +33,7 @@ Partial Module Module1
             Case "zip" : Return "application/zip"
             Case "tar" : Return "application/x-tar"
             Case "sit" : Return "application/x-stuffit"
-            Case "jar" : Return "application/java-archiver"
+            Case "jar" : Return "application/java-archive"
             Case Else : Return "application/octet-stream"
         End Select
 
@@ -73,12 +74,17 @@ Partial Module Module1
         End If
         ' The HTML body is split in three. Part 0 runs through the line break after the "<body"
         ' tag, part 1 is the inner body, and part 2 starts at "</body>". Example: "<body" at 10,
-        ' ">" at 15 and a line break at 16–17 give a start position of 18. The body tag must end
-        ' with ">" and a line break.
+        ' ">" at 15 and a line break at 16–17 give a start position of 18. A line break directly
+        ' after ">" is optional.
         If MailType = -1 Then
             ' HTML形式
 
-            intBodyStartPos = CShort(InStr(InStr(1, strMailBody, "<body") + 4, strMailBody, ">" & vbCrLf) + 3)
+            intBodyStartPos = CShort(InStr(InStr(1, strMailBody, "<body") + 4, strMailBody, ">") + 1)
+            If Mid(strMailBody, intBodyStartPos, 2) = vbCrLf Then
+                intBodyStartPos = intBodyStartPos + 2S
+            ElseIf Mid(strMailBody, intBodyStartPos, 1) = vbLf Then
+                intBodyStartPos = intBodyStartPos + 1S
+            End If
             lngBodyEndPos = InStr(1, strMailBody, "</body>") - 1
             ' If a marker is missing, Left or Mid gets an invalid position and throws. The error
             ' is swallowed, so that element keeps its previous value. strMailBodyPart must already
@@ -174,7 +180,7 @@ Partial Module Module1
                     strMailMessage = strMailMessage & strMailBody & vbCrLf
                 End If
             End If
-            If MailType = -1 Then
+            If MailType = -1 And (sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0) Then
                 strMailMessage = strMailMessage & strMailBodyPart(2) & vbCrLf
             End If
         Else
@@ -189,7 +195,7 @@ Partial Module Module1
                         strMailMessage = strMailMessage & strMailBody & vbCrLf
                     End If
                 End If
-                If MailType = -1 Then
+                If MailType = -1 And (sendMemberFlag = -1 Or importFlag = -1 Or InsertFlag > 0) Then
                     strMailMessage = strMailMessage & strMailBodyPart(2) & vbCrLf
                 End If
             End If

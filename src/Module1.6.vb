@@ -622,17 +622,21 @@ Partial Module Module1
                 If MailType = -1 Then
                     Dim wkStr As String
                     wkStr = strMailBody.ToLower()
-                    ' The inner body starts right after the line break that ends the <body
-                    ' ...> tag. The tag must be followed by CRLF, because without it InStr
-                    ' gives 0 and the result is 3. For "<html>" CRLF "<body>" CRLF "Hi" CRLF
-                    ' "</body>", "<body" is at 9, the ">" CRLF search starts at 13, finds 14,
-                    ' and the start is 17.
-                    intBodyStartPos = InStr(InStr(1, wkStr, "<body") + 4, wkStr, ">" & vbCrLf) + 3
+                    ' The inner body starts right after the <body ...> tag and the line break
+                    ' that may follow it; with no ">" the result is 1. For "<html>" CRLF
+                    ' "<body>" CRLF "Hi" CRLF "</body>", "<body" is at 9, the ">" search starts
+                    ' at 13, finds 14, and the start is 17.
+                    intBodyStartPos = InStr(InStr(1, wkStr, "<body") + 4, wkStr, ">") + 1
+                    If Mid(wkStr, intBodyStartPos, 2) = vbCrLf Then
+                        intBodyStartPos = intBodyStartPos + 2S
+                    ElseIf Mid(wkStr, intBodyStartPos, 1) = vbLf Then
+                        intBodyStartPos = intBodyStartPos + 1S
+                    End If
                     ' Position of the last character before "</body>". In the example above
                     ' "</body>" is at 21, so this is 20 and part 1 covers 17 to 20, "Hi" plus
                     ' CRLF.
                     lngBodyEndPos = InStr(1, wkStr, "</body>") - 1
-                    If intBodyStartPos = 3 Or lngBodyEndPos = -1 Then
+                    If intBodyStartPos = 1 Or lngBodyEndPos = -1 Then
                         sendContent = "HMTL形式のメールには<body>タグが必要です。"
                         rtnCode = 303
                         GoTo errorSet
