@@ -116,7 +116,8 @@ Partial Module Module1
 				End If
 			End Using
 		Catch ex As Exception
-			' Errors are silent here and look the same as a missing row.
+			' Errors show a message and then return Nothing, as a missing row does.
+			MessageBox.Show("クライアントIDの取得時にエラーが発生しました。" & vbCrLf & ex.Message, _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			Return Nothing
 		End Try
 
@@ -182,6 +183,7 @@ Partial Module Module1
 				Return _cnt > 0
 			End Using
 		Catch ex As Exception
+			MessageBox.Show("クライアントIDの更新時にエラーが発生しました。" & vbCrLf & ex.Message, _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			Return False
 		End Try
 
