@@ -188,7 +188,7 @@ Partial Module Module1
                 End If
 
                 If String.IsNullOrEmpty(dr("SMTPPort").ToString()) = True Then
-                    SMTPPort = CInt("")
+                    SMTPPort = 25
                 Else
                     SMTPPort = CInt(dr("SMTPPort").ToString().Trim())
                 End If
@@ -215,7 +215,7 @@ Partial Module Module1
 
 
                 If String.IsNullOrEmpty(dr("POP3Port").ToString()) = True Then
-                    POP3Port = CInt("")
+                    POP3Port = 110
                 Else
                     POP3Port = CInt(dr("POP3Port").ToString())
                 End If
@@ -232,13 +232,13 @@ Partial Module Module1
                     BccAddress = dr("BccAddress").ToString().Trim()
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("import"))) = True Then
+                If String.IsNullOrEmpty(dr("import").ToString()) = True Then
                     importFlag = 0
                 Else
                     importFlag = CShort(dr("import"))
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("memberFlag"))) = True Then
+                If String.IsNullOrEmpty(dr("memberFlag").ToString()) = True Then
                     sendMemberFlag = 0
                 Else
                     sendMemberFlag = CShort(dr("memberFlag"))
@@ -250,14 +250,14 @@ Partial Module Module1
                     memberText = dr("MemberStr").ToString().Trim()
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("MemberFormat"))) = True Then
+                If String.IsNullOrEmpty(dr("MemberFormat").ToString()) = True Then
                     ' MemberFormat is kept as text, with "0" when empty.
                     MemberFormat = CStr(0)
                 Else
                     MemberFormat = CStr(dr("MemberFormat"))
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("sendCheckClear"))) = True Then
+                If String.IsNullOrEmpty(dr("sendCheckClear").ToString()) = True Then
                     sendCheckFlag = 0
                 Else
                     sendCheckFlag = CShort(dr("sendCheckClear"))
@@ -335,7 +335,7 @@ Partial Module Module1
                     refReplyCheck = dr("CReplyCheck").ToString().Trim()
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("PersonalAttach"))) = True Then
+                If String.IsNullOrEmpty(dr("PersonalAttach").ToString()) = True Then
                     AttachSwitch = 0
                 Else
                     AttachSwitch = CShort(dr("PersonalAttach"))
@@ -375,7 +375,7 @@ Partial Module Module1
                         refiStr(i) = dr("iStr" & CStr(i + 1)).ToString().Trim()
                     End If
 
-                    If String.IsNullOrEmpty(CStr(dr("i_null" & CStr(i + 1)))) = True Then
+                    If String.IsNullOrEmpty(dr("i_null" & CStr(i + 1)).ToString()) = True Then
                         refiNull(i) = False
                     Else
                         refiNull(i) = CBool(dr("i_null" & CStr(i + 1)))
@@ -469,7 +469,7 @@ Partial Module Module1
                     strWString = dr("wString").ToString().Trim()
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("CcUse"))) = True Then
+                If String.IsNullOrEmpty(dr("CcUse").ToString()) = True Then
                     CcMode = False
                 Else
                     CcMode = CBool(dr("CcUse"))
@@ -493,13 +493,13 @@ Partial Module Module1
                 ' SMTP-omit and sender-change settings are forced off and their columns are not
                 ' read.
                 If SpModeFlag = 1 Then
-                    If String.IsNullOrEmpty(CStr(dr("SmtpOmit"))) = True Then
+                    If String.IsNullOrEmpty(dr("SmtpOmit").ToString()) = True Then
                         SmtpOmitMode = False
                     Else
                         SmtpOmitMode = CBool(dr("SmtpOmit"))
                     End If
 
-                    If String.IsNullOrEmpty(CStr(dr("SenderChange"))) = True Then
+                    If String.IsNullOrEmpty(dr("SenderChange").ToString()) = True Then
                         SenderChangeMode = False
                     Else
                         SenderChangeMode = CBool(dr("SenderChange"))
@@ -527,14 +527,14 @@ Partial Module Module1
                 End If
 
 
-                If String.IsNullOrEmpty(CStr(dr("MailType"))) = True Then
+                If String.IsNullOrEmpty(dr("MailType").ToString()) = True Then
                     MailType = 0
                 Else
                     MailType = CShort(dr("MailType"))
                 End If
 
                 ' An empty MailCharacter falls back to MAIL_CHARACTER_CODE.
-                If String.IsNullOrEmpty(CStr(dr("MailCharacter"))) = True Then
+                If String.IsNullOrEmpty(dr("MailCharacter").ToString()) = True Then
                     CharCode = MAIL_CHARACTER_CODE
                 Else
                     CharCode = CStr(dr("MailCharacter"))
@@ -563,7 +563,7 @@ Partial Module Module1
                 End Select
 
 
-                If String.IsNullOrEmpty(CStr(dr("Title"))) = True Then
+                If String.IsNullOrEmpty(dr("Title").ToString()) = True Then
                     TitleFlg = False
                 Else
                     TitleFlg = CBool(dr("Title"))
@@ -596,40 +596,40 @@ Partial Module Module1
                     intSleepTime = CShort((dr("SleepTime")).ToString())
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("SendLimit"))) = True Then
+                If String.IsNullOrEmpty(dr("SendLimit").ToString()) = True Then
                     lngSendLimit = 0
                 Else
                     lngSendLimit = CInt(dr("SendLimit"))
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("ReconnectInterval"))) = True Then
+                If String.IsNullOrEmpty(dr("ReconnectInterval").ToString()) = True Then
                     ' A missing reconnect interval defaults to 5 seconds.
                     intReconnectInterval = 5
                 Else
                     intReconnectInterval = CInt(dr("ReconnectInterval"))
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("NewLinePosition"))) = True Then
+                If String.IsNullOrEmpty(dr("NewLinePosition").ToString()) = True Then
                     ' A missing line length defaults to 76 characters.
                     intNewLinePosition = 76
                 Else
                     intNewLinePosition = CInt(dr("NewLinePosition"))
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("CheckStatusQuo"))) = True Then
+                If String.IsNullOrEmpty(dr("CheckStatusQuo").ToString()) = True Then
                     ' These three flags are kept as the column's text, with "False" when empty.
                     CheckStatusQuo = CStr(False)
                 Else
                     CheckStatusQuo = CStr(dr("CheckStatusQuo"))
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("CheckMobile"))) = True Then
+                If String.IsNullOrEmpty(dr("CheckMobile").ToString()) = True Then
                     CheckMobile = CStr(False)
                 Else
                     CheckMobile = CStr(dr("CheckMobile"))
                 End If
 
-                If String.IsNullOrEmpty(CStr(dr("CheckRFC"))) = True Then
+                If String.IsNullOrEmpty(dr("CheckRFC").ToString()) = True Then
                     CheckRFC = CStr(False)
                 Else
                     CheckRFC = CStr(dr("CheckRFC"))
