@@ -88,7 +88,7 @@ Partial Module Module1
                 intAttachFileFlag = iStat
                 ecnt = 0
 
-                If IsDBNull(myDR("SUBJECT").ToString) Then
+                If IsDBNull(myDR("SUBJECT")) Then
                     strMailSubject = ""
                     getMailText = -2
                 Else
@@ -97,7 +97,7 @@ Partial Module Module1
                     strMailSubjectORG = strMailSubject
                 End If
 
-                If IsDBNull(myDR("BodyMessage").ToString) Then
+                If IsDBNull(myDR("BodyMessage")) Then
                     strMailBody = ""
                     getMailText = -3
                 Else
@@ -192,7 +192,20 @@ Partial Module Module1
             ' strWCol(i), strWKey(i) and strWJoin(i).
             For Each row As DataRow In dtb.Rows
                 ftype(i) = row("ProviderType")
-                Select Case row("ProviderType")
+                Dim pType As Integer = CInt(row("ProviderType"))
+                If TypeOf myCn Is OdbcConnection Then
+                    Select Case CType(pType, OdbcType)
+                        Case OdbcType.Char, OdbcType.NChar, OdbcType.NText, OdbcType.NVarChar, OdbcType.Text, OdbcType.VarChar
+                            pType = 202
+                        Case OdbcType.Bit
+                            pType = 11
+                        Case OdbcType.Date, OdbcType.DateTime, OdbcType.SmallDateTime
+                            pType = 135
+                        Case Else
+                            pType = 0
+                    End Select
+                End If
+                Select Case pType
                     Case 202, 203, 200, 201, 129, &H82  ' 文字型
                         ' Text keys match anywhere in the column, and single quotes are doubled.
                         ' For example, the key it's becomes Like '%it''s%'.
@@ -352,7 +365,9 @@ Partial Module Module1
                 strWFlag = 0
             End If
 
-            If strWFlag = 0 Then
+            ' An empty filter means none, unless MakeMasterWhere failed on set search columns; then
+            ' the query fails and nothing is sent.
+            If strWFlag = 0 OrElse (MasterWhere = "" And (strWFlag <> 1 Or strWCol(0) = "")) Then
                 ReturnStr = ReturnStr & " WHERE "
             Else
                 ' MasterWhere is wrapped in parentheses so that an OR inside it cannot loosen the
@@ -451,11 +466,11 @@ Partial Module Module1
             ' An unset or empty CheckRFC counts as False, which turns on the checks for two dots
             ' in a row and a dot before the at sign.
             If CBool(CheckRFC) = False Then
-                If tmpText.IndexOf("..") > 0 Then
+                If tmpText.IndexOf("..") >= 0 Then
                     CheckAddress = -1
                     Exit Function
                 End If
-                If tmpText.IndexOf(".@") > 0 Then
+                If tmpText.IndexOf(".@") >= 0 Then
                     CheckAddress = -1
                     Exit Function
                 End If
