@@ -57,6 +57,9 @@ Partial Module Module1
             Dim rowD As DataRow = dtSetRsv.Tables("rsvTimeTable").Rows(i)
 
             resSendMailH = getAccountTableName(rowD.Item("rsvSetupName")) '設定テーブルのリード
+            If resSendMailH <> 0 Then
+                Return "異常終了"
+            End If
 
             ' strWFlag is a String compared with numbers through implicit conversion. Any value
             ' other than 1 or 2 leaves MasterWhere as it was before.
