@@ -85,7 +85,12 @@ Partial Module Module1
                 strPOP3ServerName = FConnectRule.POP3ServerName.Text
                 strPop3Account = FConnectRule.Pop3Account.Text
                 strPop3Password = FConnectRule.Pop3Password.Text
-                POP3Port = CInt(FConnectRule.POP3Port.Text)
+                If FConnectRule.POP3Port.Text.Trim.Length > 0 Then
+                    POP3Port = CInt(FConnectRule.POP3Port.Text)
+                ElseIf AuthSystem = 0 And SmtpOmitMode = False Then
+                    MessageBox.Show("ポート番号を入力してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return -1
+                End If
 
             End With
 
@@ -240,14 +245,14 @@ Partial Module Module1
             'ホスト名が一致するかを確認
             Try
                 Dim strPop3MailHostIP As String
-                strPop3MailHostIP = System.Net.Dns.GetHostEntry(strPOP3ServerName).AddressList(0).ToString
+                strPop3MailHostIP = GetPreferredHostIP(strPOP3ServerName)
 
-                sw = strPop3MailHostIP.LastIndexOf(".")
-                Dim strBaseIP As String = strPop3MailHostIP.Substring(0, sw)
+                sw = strPop3MailHostIP.LastIndexOfAny(New Char() {"."c, ":"c})
+                Dim strBaseIP As String = strPop3MailHostIP.Substring(0, sw + 1)
 
                 Try
                     Dim strSMTPMailHostIP As String
-                    strSMTPMailHostIP = System.Net.Dns.GetHostEntry(strSMTPServerName).AddressList(0).ToString
+                    strSMTPMailHostIP = GetPreferredHostIP(strSMTPServerName)
 
                     If Not strSMTPMailHostIP.StartsWith(strBaseIP) Then
                         If m = 0 Then
@@ -298,6 +303,7 @@ Partial Module Module1
                     Return -1
                 End Try
 
+                Try
                 Try
 
                     ReceiveData()
@@ -398,6 +404,13 @@ Partial Module Module1
                     ansewer = 0
                 End If
                 Return 0
+                Finally
+                    Try
+                        SendData("QUIT" & vbCrLf)
+                    Catch ex As Exception
+                    End Try
+                    client.Close()
+                End Try
 
             Else
 
@@ -511,6 +524,7 @@ Partial Module Module1
         Else
 
             '送信サーバーへ接続
+            Try
             Try
                 ' This path starts TLS before the SMTP greeting, so the port must speak TLS from
                 ' the first byte. AuthenticateAsClient checks the certificate against
@@ -635,9 +649,25 @@ Partial Module Module1
             End If
 
             Return 0
+            Finally
+                If sslSender IsNot Nothing Then
+                    sslSender.Dispose()
+                End If
+                client.Close()
+            End Try
 
         End If
 
+    End Function
+
+    Private Function GetPreferredHostIP(hostName As String) As String
+        Dim list As IPAddress() = System.Net.Dns.GetHostEntry(hostName).AddressList
+        For Each a As IPAddress In list
+            If a.AddressFamily = AddressFamily.InterNetwork Then
+                Return a.ToString
+            End If
+        Next
+        Return list(0).ToString
     End Function
 
 
