@@ -195,23 +195,27 @@ Partial Module Module1
 
 
     ''' <summary>
-    ''' Does a single Read of at most 2049 bytes, so the result holds only what that one call
-    ''' returned.
+    ''' Reads in chunks of at most 2049 bytes until one complete server reply has arrived or the
+    ''' peer closes the connection.
     ''' </summary>
     Public Function ReadMessage(sslStream As SslStream) As String
         Dim messageData As Byte() = New Byte(2048) {}
         Dim builder As StringBuilder = New StringBuilder()
         Dim numBytes As Integer = (-1)
 
-        ' Read the  message sent by the server.
-        numBytes = sslStream.Read(messageData, 0, messageData.Length)
-
         ' Use Decoder class to convert from bytes to UTF8
         ' in case a character spans two buffers.
         Dim decoder As Decoder = Encoding.UTF8.GetDecoder()
-        Dim chars As Char() = New Char(decoder.GetCharCount(messageData, 0, numBytes)) {}
-        decoder.GetChars(messageData, 0, numBytes, chars, 0)
-        builder.Append(chars)
+        Do
+            ' Read the  message sent by the server.
+            numBytes = sslStream.Read(messageData, 0, messageData.Length)
+            If numBytes = 0 Then Exit Do
+            Dim chars As Char() = New Char(decoder.GetCharCount(messageData, 0, numBytes) - 1) {}
+            decoder.GetChars(messageData, 0, numBytes, chars, 0)
+            builder.Append(chars)
+        Loop While _
+        Not builder.ToString().EndsWith(vbNewLine) OrElse
+        Regex.IsMatch(builder.ToString(), "(?:^|\n)\d+-[^\r\n]*\r\n$")
 
         Console.WriteLine(builder)
         Return builder.ToString()
@@ -526,8 +530,8 @@ Partial Module Module1
                 Sjis = Encoding.GetEncoding(51932)
 
             Case "shift-jis"
-                ' Code page 0 selects the system default ANSI code page.
-                Sjis = Encoding.GetEncoding(0)
+                ' Code page 932 is Shift_JIS regardless of the system default ANSI code page.
+                Sjis = Encoding.GetEncoding(932)
 
             Case "iso-8859-1"
                 Sjis = Encoding.GetEncoding(28591)
