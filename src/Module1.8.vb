@@ -414,7 +414,7 @@ Partial Module Module1
     ''' </summary>
     Public Function FinedReplace(ByVal srchString As String, ByVal fndString As String, ByVal insertString As String, ByVal strEnd As Short) As String
 
-        Dim PointA As Short            '置換文字列がある場所
+        Dim PointA As Integer          '置換文字列がある場所
         Dim srchEnd As Integer         '置換検索範囲
 
         If strEnd > 0 Then
@@ -426,11 +426,11 @@ Partial Module Module1
         Dim LWidestr As String = srchString
         PointA = 0
 
-        PointA = CShort(InStr(PointA + 1, LWidestr, fndString))
+        PointA = InStr(PointA + 1, LWidestr, fndString)
 
-        ' The search restarts at position 1 after every replacement, so text just inserted is
-        ' scanned again. A match that starts after srchEnd stops the loop and is left in
-        ' place.
+        ' The search resumes just after the inserted text after every replacement, so text
+        ' just inserted is not scanned again. A match that starts after srchEnd stops the loop
+        ' and is left in place.
         Do While (Not (PointA = 0) And Not PointA > srchEnd)
             ' Keep the text before the match, then the insert, then the characters after the
             ' match. For "ab\①cd" with PointA 3 that is "ab", insertString, and the last 6 - 2
@@ -442,8 +442,8 @@ Partial Module Module1
             ' original text. For example, a 2-character marker replaced by 3 characters moves
             ' srchEnd up by 1.
             srchEnd = srchEnd - fndString.Length + insertString.Length
-            PointA = 0
-            PointA = CShort(InStr(PointA + 1, LWidestr, fndString))
+            PointA = PointA + insertString.Length - 1
+            PointA = InStr(PointA + 1, LWidestr, fndString)
         Loop
 
         FinedReplace = LWidestr
