@@ -631,6 +631,7 @@ Partial Module Module1
             ' The error is shown here and not passed on, so the caller gets no sign of it.
             MessageBox.Show("空文字列の許可時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            If Not cat Is Nothing AndAlso Not cat.ActiveConnection Is Nothing Then cat.ActiveConnection.Close()
             cat = Nothing
             col = Nothing
         End Try
@@ -661,6 +662,7 @@ Partial Module Module1
         Catch ex As Exception
             MessageBox.Show("空文字列の許可時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            If Not cat Is Nothing AndAlso Not cat.ActiveConnection Is Nothing Then cat.ActiveConnection.Close()
             cat = Nothing
             col = Nothing
         End Try
@@ -690,6 +692,7 @@ Partial Module Module1
         Catch ex As Exception
             MessageBox.Show("空文字列の許可時にエラーが発生しました", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            If Not cat Is Nothing AndAlso Not cat.ActiveConnection Is Nothing Then cat.ActiveConnection.Close()
             cat = Nothing
             col = Nothing
         End Try
@@ -764,7 +767,7 @@ Partial Module Module1
     ''' Keeps only the part of a subject before its first line break, with trailing spaces removed.
     ''' </summary>
     Public Function VerifiedSubject(ByVal OrgSubject As String) As String
-        VerifiedSubject = Nothing
+        VerifiedSubject = OrgSubject
         Try
             If InStr(OrgSubject, vbCrLf) > 0 Then
                 ' For example, "Hello  " & vbCrLf & "World": InStr gives 8, Mid takes the first 7
@@ -772,11 +775,11 @@ Partial Module Module1
                 ' 0, which returns an empty string.
                 VerifiedSubject = RTrim(Mid(OrgSubject, 1, InStr(OrgSubject, vbCrLf) - 1))
             End If
-            If InStr(strMailSubject, Chr(13)) > 0 Then
-                VerifiedSubject = RTrim(Mid(OrgSubject, 1, InStr(OrgSubject, Chr(13)) - 1))
+            If InStr(VerifiedSubject, Chr(13)) > 0 Then
+                VerifiedSubject = RTrim(Mid(VerifiedSubject, 1, InStr(VerifiedSubject, Chr(13)) - 1))
             End If
-            If InStr(strMailSubject, Chr(10)) > 0 Then
-                VerifiedSubject = RTrim(Mid(OrgSubject, 1, InStr(OrgSubject, Chr(10)) - 1))
+            If InStr(VerifiedSubject, Chr(10)) > 0 Then
+                VerifiedSubject = RTrim(Mid(VerifiedSubject, 1, InStr(VerifiedSubject, Chr(10)) - 1))
             End If
         Catch ex As Exception
             ' On any error the subject is returned unchanged.
