@@ -58,6 +58,15 @@ Public Class GridTests
                        Assert.Equal("検索条件一致数/レコード総数 ---> 1 / 4", f.InformationLabel.Text)
                    End Sub)
         Assert.Empty(UiHost.Messages)
+        ' A range (TO) on a text column is refused, and the rows found before stay shown.
+        UiHost.Run(Sub()
+                       f.SearchJoin.SelectedItem = "TO"
+                       f.SearchColumn2.SelectedItem = "NAME"
+                       f.SearchKey2.Text = "Z"
+                       Search(f, "NAME", "A")
+                       Assert.Equal("2", Shown(f))
+                   End Sub)
+        Assert.True(UiHost.Said("検索条件に何らかの問題があります。"))
     End Sub
 
     <Fact>

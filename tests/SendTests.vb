@@ -146,6 +146,30 @@ Public Class SendTests
     End Sub
 
     <Fact>
+    Public Sub HtmlMailWithTheBodyTagOnItsFirstLineGoesOutWholeOnce()
+        Dim srv As New MailServer()
+        UiHost.MainWindow()
+        Compose(Setting(srv, ", MailType=-1, InsertNum=0", "a@example.test,A,CoA,1").Name, "件名", "<html><body><p>本文</p>" & vbLf & "</body></html>")
+        Assert.True(srv.WaitFor(1), String.Join(vbLf, UiHost.Messages))
+        Dim html = Mail(srv.Mails.Single().Data).HtmlBody
+        Assert.Contains("<body><p>本文</p>", html)
+        Assert.Equal(1, html.Split({"</body>"}, StringSplitOptions.None).Length - 1)
+    End Sub
+
+    <Fact>
+    Public Sub FilterOnATextColumnOfAMariaDbDsnSendsToTheMatchingMemberOnly()
+        Dim srv As New MailServer()
+        UiHost.MainWindow()
+        Dim name = "send-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        TestData.AddSetting(name, "", srv)
+        BitMailPRO9.Module1.CryptFlag = "Pass"
+        BitMailPRO9.Module5.Encrypt("bitmail")
+        TestData.Exec(Path.Combine(TestData.DataFolder(), "regPRO.nbs"), "UPDATE ConnectRule SET dbFileType=40, ServerName='BitMailMySQL', dbUserID='bitmail', dbPassword=?, CTable='members', CSendCheck='send', CTestSend='', CEmail='email', CName='uname', CCompany='', CAttach1='', InsertNum=0, iStr1='', wFlag='1', wCol1='uname', wKey1='Taro' WHERE NicName=?", BitMailPRO9.Module1.CryptPasswd, name)
+        Compose(name, "件名", "本文")
+        Assert.Equal({"taro@example.test"}, srv.Mails.Single().Rcpt)
+    End Sub
+
+    <Fact>
     Public Sub InvalidAddressIsLoggedAsAnErrorAndNotSent()
         Dim srv As New MailServer()
         UiHost.MainWindow()

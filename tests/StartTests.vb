@@ -44,6 +44,12 @@ Public Class StartTests
         UiHost.CloseMainWindow()
         Dim f = UiHost.MainWindow()
         UiHost.Run(Sub() Assert.Contains("start-list", f.SelectRule.Items.Cast(Of String)()))
+        ' A settings file left by an older install under the user's VisualStore folder is taken over.
+        Dim old = IO.Directory.CreateDirectory(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "VisualStore", "Program Files", "BitMailPRO9")).FullName
+        IO.File.Move(IO.Path.Combine(TestData.DataFolder(), "regPRO.nbs"), IO.Path.Combine(old, "regPRO.nbs"))
+        UiHost.CloseMainWindow()
+        f = UiHost.MainWindow()
+        UiHost.Run(Sub() Assert.Contains("start-list", f.SelectRule.Items.Cast(Of String)()))
     End Sub
 
     <Fact>
