@@ -44,8 +44,9 @@ Partial Module Module1
         rtnERR = 0
         rtnOK = 0
         ' A body typed under Mono ends its lines with LF only; it goes out on CRLF lines, also when
-        ' 本文の体裁を維持する skips setNewLineCode.
+        ' 本文の体裁を維持する skips setNewLineCode, and in an HTML mail, which is split from strMailBody.
         strMailBodyOrg = Replace(Replace(strMailBodyOrg, vbCrLf, vbLf), vbLf, vbCrLf)
+        strMailBody = Replace(Replace(strMailBody, vbCrLf, vbLf), vbLf, vbCrLf)
         startTime = Now()
         FBase.DataGridView1.Visible = False
         dtSetDGV.Dispose()
