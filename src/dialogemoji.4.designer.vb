@@ -1,4 +1,0 @@
-Partial Class DialogEmoji
-    Inherits System.Windows.Forms.Form
-
-End Class
