@@ -156,8 +156,8 @@ Partial Class FBase
                 MessageBox.Show("接続ログのレコード数が100,000を超えています。接続ログの削除を行ってください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
 
-            ' 10000 ms is a 10-second tick.
-            Timer1.Interval = 10000
+            ' TIMER_INTERVAL, 10000 ms, is a 10-second tick.
+            Timer1.Interval = TIMER_INTERVAL
             TimerOnMe()
 
         Catch ex As Exception
