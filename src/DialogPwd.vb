@@ -50,7 +50,7 @@ Public Class DialogPwd
             FConnectRule.CAttach3.Enabled = True        '特定のフィールドから３
 
             ' FConnectRule.iStrs and i_nulls must each hold at least 20 elements.
-            For i = 0 To 19
+            For i = 0 To InsertMax
                 FConnectRule.iStrs(i).Enabled = True
                 FConnectRule.i_nulls(i).Enabled = True
             Next

@@ -39,7 +39,7 @@ Partial Class FBase
             If refAttach2.Length > 0 Then cols.Add(L & refAttach2 & R & " AS " & Q & "ATTACH2" & Q)
             If refAttach3.Length > 0 Then cols.Add(L & refAttach3 & R & " AS " & Q & "ATTACH3" & Q)
             '挿入文字の列は元の列名のまま
-            For i As Integer = 0 To 19
+            For i As Integer = 0 To InsertMax
                 If refiStr(i).Length > 0 Then cols.Add(L & refiStr(i) & R)
             Next
 

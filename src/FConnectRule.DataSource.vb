@@ -57,7 +57,7 @@ Partial Class FConnectRule
             {"wCol1", wCol1.Text}, {"wCol2", wCol2.Text}, {"wCol3", wCol3.Text}, {"wCol4", wCol4.Text}, {"wCol5", wCol5.Text},
             {"wKey1", wKey1.Text}, {"wKey2", wKey2.Text}, {"wKey3", wKey3.Text}, {"wKey4", wKey4.Text}, {"wKey5", wKey5.Text},
             {"wJoin1", wJoin1.Text}, {"wJoin2", wJoin2.Text}, {"wJoin3", wJoin3.Text}, {"wJoin4", wJoin4.Text}, {"wString", wString.Text}}
-        For i = 0 To 19
+        For i = 0 To InsertMax
             Rule.Add("iStr" & CStr(i + 1), iStrs(i).Text)
             Rule.Add("i_null" & CStr(i + 1), i_nulls(i).Checked)
         Next i

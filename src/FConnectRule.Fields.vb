@@ -177,7 +177,7 @@ Partial Friend Class FConnectRule
 
         Dim i As Short
         ' iStrs must hold 20 combo boxes, indexes 0 to 19, before this runs.
-        For i = 0 To 19
+        For i = 0 To InsertMax
             iStrs(i).Text = ""
             iStrs(i).Items.Clear()
         Next i
@@ -209,7 +209,7 @@ Partial Friend Class FConnectRule
         CCEmail.Text = tmpCCEmail
         ' tmpRefiStr is one-based, so iStrs(0) takes tmpRefiStr(1) and iStrs(19) takes
         ' tmpRefiStr(20). The array must reach index 20.
-        For i = 0 To 19
+        For i = 0 To InsertMax
             iStrs(i).Text = tmpRefiStr(i + 1)
         Next i
 
@@ -238,7 +238,7 @@ Partial Friend Class FConnectRule
         tmpAttach3 = CAttach3.Text.Trim
         tmpCCName = CCName.Text.Trim
         tmpCCEmail = CCEmail.Text.Trim
-        For i = 0 To 19
+        For i = 0 To InsertMax
             ' The iStrs texts are stored untrimmed, unlike the fixed fields above.
             tmpRefiStr(i + 1) = iStrs(i).Text
         Next i

@@ -424,7 +424,7 @@ Partial Friend Class FConnectRule
                     End If
 
                     '*** 20140410 Update for iniファイル文字コード ***↓
-                    For i As Short = 0 To 19
+                    For i As Short = 0 To InsertMax
                         If IsDBNull(dr("iStr" & CStr(i + 1))) Then
                             iStrs(i).Text = ""
                         Else

@@ -150,7 +150,7 @@ Partial Class FConnectRule
         Dim i As Short
         Dim InsertNum As Integer = Val(InsertFlag.Text)
 
-        For i = 0 To 19
+        For i = 0 To InsertMax
             iStrs(i).Enabled = (i < InsertNum)
             i_nulls(i).Enabled = (i < InsertNum)
         Next i
@@ -252,7 +252,7 @@ Partial Class FConnectRule
             SmtpAccount.Enabled = False
             SmtpPassword.Enabled = False
             SSLConn.Enabled = False
-            For i = 0 To 19
+            For i = 0 To InsertMax
                 iStrs(i).Enabled = False
                 i_nulls(i).Enabled = False
             Next i
@@ -325,7 +325,7 @@ Partial Class FConnectRule
             cmb.Text = ""
             cmb.Items.Clear()
         Next
-        For i = 0 To 19
+        For i = 0 To InsertMax
             iStrs(i).Text = ""
             iStrs(i).Items.Clear()
         Next i

@@ -365,7 +365,7 @@ Partial Module Module1
                     InsertFlag = CShort(dr("InsertNum").ToString())
                 End If
 
-                For i As Short = 0 To 19
+                For i As Short = 0 To InsertMax
                     ' Columns iStr1 to iStr20 and i_null1 to i_null20 go to indexes 0 to 19.
                     ' refiStr and refiNull must already hold at least 20 elements when this runs,
                     ' because they are not resized here.

@@ -414,7 +414,7 @@ Partial Module Module1
     Public Sub InsertTextCheck()
 
         Dim iCnt As Short
-        For iCnt = 0 To 19
+        For iCnt = 0 To InsertMax
             iStrUse(iCnt) = False
         Next
 

@@ -298,7 +298,7 @@ Partial Module Module1
 
                     ' refiStr must hold 20 entries. Insert fields keep their own column names,
                     ' with no alias.
-                    For i As Int16 = 0 To 19
+                    For i As Int16 = 0 To InsertMax
                         If refiStr(i).Length > 0 Then ReturnStr = ReturnStr & "," & refiStr(i) & " "
                     Next
                     If CCNameFld.Length > 0 Then
@@ -342,7 +342,7 @@ Partial Module Module1
                     If refAttach3.Length > 0 Then
                         ReturnStr = ReturnStr & ",[" & refAttach3 & "] AS Attach3 "
                     End If
-                    For i As Int16 = 0 To 19
+                    For i As Int16 = 0 To InsertMax
                         If refiStr(i).Length > 0 Then ReturnStr = ReturnStr & ",[" & refiStr(i) & "] "
                     Next
                     If CCNameFld.Length > 0 Then

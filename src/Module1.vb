@@ -706,7 +706,7 @@ Module Module1
         refAttach2 = ""
         refAttach3 = ""
         InsertFlag = 0
-        For i As Short = 0 To 19
+        For i As Short = 0 To InsertMax
             refiStr(i) = ""
         Next
 
