@@ -118,7 +118,7 @@ Friend Class FCsvConvert
 		
 	End Sub
 	
-	Private Sub _Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConvertNext.Click
+	Private Sub ConvertNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConvertNext.Click
 		
 		Dim sqlStr As String
 		Dim cmd As OleDbCommand
