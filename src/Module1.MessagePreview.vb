@@ -39,6 +39,18 @@ Partial Module Module1
 
     End Function
 
+    ''' <summary>
+    ''' The position right after the "<body ...>" tag and the line break (CRLF or LF) that may
+    ''' follow it; 1 when no ">" follows "<body". sendMail and setSendMessagePre split the HTML body
+    ''' here.
+    ''' </summary>
+    Public Function HtmlBodyStart(ByVal body As String) As Short
+        Dim pos As Short = CShort(InStr(InStr(1, body, "<body") + 4, body, ">") + 1)
+        If Mid(body, pos, 2) = vbCrLf Then Return pos + 2S
+        If Mid(body, pos, 1) = vbLf Then Return pos + 1S
+        Return pos
+    End Function
+
     ' パスを使わず、ファイル名のみを返す
     Public Function getFileName(ByRef FilePath As String) As String
         Dim pathPos As Integer = 0
@@ -79,12 +91,7 @@ Partial Module Module1
         If MailType = -1 Then
             ' HTML形式
 
-            intBodyStartPos = CShort(InStr(InStr(1, strMailBody, "<body") + 4, strMailBody, ">") + 1)
-            If Mid(strMailBody, intBodyStartPos, 2) = vbCrLf Then
-                intBodyStartPos = intBodyStartPos + 2S
-            ElseIf Mid(strMailBody, intBodyStartPos, 1) = vbLf Then
-                intBodyStartPos = intBodyStartPos + 1S
-            End If
+            intBodyStartPos = HtmlBodyStart(strMailBody)
             lngBodyEndPos = InStr(1, strMailBody, "</body>") - 1
             ' If a marker is missing, Left or Mid gets an invalid position and throws. The error
             ' is swallowed, so that element keeps its previous value. strMailBodyPart must already

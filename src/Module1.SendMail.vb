@@ -627,12 +627,7 @@ Partial Module Module1
                     ' that may follow it; with no ">" the result is 1. For "<html>" CRLF
                     ' "<body>" CRLF "Hi" CRLF "</body>", "<body" is at 9, the ">" search starts
                     ' at 13, finds 14, and the start is 17.
-                    intBodyStartPos = InStr(InStr(1, wkStr, "<body") + 4, wkStr, ">") + 1
-                    If Mid(wkStr, intBodyStartPos, 2) = vbCrLf Then
-                        intBodyStartPos = intBodyStartPos + 2S
-                    ElseIf Mid(wkStr, intBodyStartPos, 1) = vbLf Then
-                        intBodyStartPos = intBodyStartPos + 1S
-                    End If
+                    intBodyStartPos = HtmlBodyStart(wkStr)
                     ' Position of the last character before "</body>". In the example above
                     ' "</body>" is at 21, so this is 20 and part 1 covers 17 to 20, "Hi" plus
                     ' CRLF.
