@@ -90,7 +90,6 @@ Friend Class FSign
         End Try
     End Sub
     Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
-        getSignList()
         Me.Close()
     End Sub
 
@@ -149,7 +148,6 @@ Friend Class FSign
 
         End If
 
-        getSignList()
         Me.Close()
     End Sub
 End Class
