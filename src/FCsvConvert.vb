@@ -57,9 +57,7 @@ Friend Class FCsvConvert
 			If CheckFieldType <> 3 Then
 				Call System.Windows.Forms.MessageBox.Show("ID No.フィールドはオートナンバー型フィールドを選択してください。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Stop)
 				FldID.Text = ""
-				' The Next button is rechecked for the rejected choice before leaving.
-				NextButtonCheck()
-				Exit Sub
+				' The Next button is rechecked for the rejected choice below.
 			End If
 		End If
 		NextButtonCheck()
