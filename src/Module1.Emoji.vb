@@ -702,8 +702,6 @@ Partial Module Module1
 
             dr.Close()
 
-            ecnt = wCnt
-
             Return strTarget
 
         Catch ex As Exception
