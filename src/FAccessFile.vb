@@ -118,14 +118,12 @@ Friend Class FAccessFile
 
         Dim fldSizeStr As Int16
         Dim OleString As String = ""
-        ' The connection is opened below, outside the Try. An error from Open is therefore not
-        ' handled by the Catch or Finally of this method.
         OleString = "Provider=Microsoft.ACE.OLEDB.12.0" & ";" & "Data Source=" & mdbName & ";" & ";Jet OLEDB:Engine Type=6;"
         Dim chkCn As New System.Data.OleDb.OleDbConnection(OleString)
-        chkCn.Open()
         Dim chkSql As String
         Dim chkcmd As System.Data.OleDb.OleDbCommand
         Try
+            chkCn.Open()
             ' The cases must match the FldType item texts exactly. Any other text adds nothing,
             ' but AccessDBNullUpdate below still runs.
             Select Case FldType.Text

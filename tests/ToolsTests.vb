@@ -139,11 +139,16 @@ Public Class ToolsTests
                                                               f.addField.PerformClick()
                                                               f.AddFld.PerformClick()
                                                               fields.AddRange(f.FldList.Items.Cast(Of String)())
+                                                              ' A file gone from its place is refused with the add message.
+                                                              Dim mdb = f.AccessFile.Text
+                                                              f.AccessFile.Text = mdb & ".gone"
+                                                              f.addField.PerformClick()
+                                                              f.AccessFile.Text = mdb
                                                           End Sub)
         UiHost.OnDialog = Nothing
 
         Assert.Null(failure)
-        Assert.False(UiHost.Said("エラー"), String.Join("|", UiHost.Messages))
+        Assert.Equal({"フィールド追加の際にエラーが発生しました"}, UiHost.Messages.Where(Function(m) m.Contains("エラー")).Select(Function(m) m.Trim()))
         Assert.Equal({"CustomerName", "ID", "MailAddress", "SendCheck"}, fields.OrderBy(Function(n) n))
     End Sub
 End Class
