@@ -200,7 +200,7 @@ Partial Module Module1
                                 If Not (intStrLen - 1 < intCnt2 + intNewLinePosition2) Then
                                     txt = txt & vbCrLf & strLine.Substring(intCnt2 + intNewLinePosition2)
                                 Else
-                                    txt = strLine
+                                    txt = txt & vbCrLf & strLine.Substring(intCnt2)
                                 End If
                             End If
                             intCnt2 = intNewLinePosition2 + intCnt2

@@ -73,19 +73,21 @@ Public Class SendTests
                         m.MailBody.SelectionStart = m.MailBody.TextLength
                         BitMailPRO9.My.MyProject.Forms.DialogEmoji.EB_48.PerformClick()
                     End Sub
-        ' A test send, then the send; the body typed with LF line ends, as a TextBox gives them here.
-        Compose(s.Name, "\① " & s.Name, "本文 \①" & vbLf & "2行目", Sub(m)
-                                                                        emoji(m)
-                                                                        m.TestSendCheck.Checked = True
-                                                                    End Sub)
+        ' A test send, then the send; the body typed with LF line ends, as a TextBox gives them here,
+        ' and a line of 39 full-width characters, which wraps after 38 (76 bytes).
+        Dim text = "本文 \①" & vbLf & StrDup(39, "あ") & vbLf & "2行目"
+        Compose(s.Name, "\① " & s.Name, text, Sub(m)
+                                                  emoji(m)
+                                                  m.TestSendCheck.Checked = True
+                                              End Sub)
         Assert.Equal({"off@example.test"}, srv.Mails.Single().Rcpt)
-        Compose(s.Name, "\① " & s.Name, "本文 \①" & vbLf & "2行目", emoji)
+        Compose(s.Name, "\① " & s.Name, text, emoji)
 
         Assert.True(srv.WaitFor(3))
         Assert.Equal({"pc@example.test", "m@docomo.ne.jp"}, srv.Mails.Skip(1).Select(Function(x) x.Rcpt.Single()).ToArray())
         Dim pc = Mail(srv.Mails(1).Data)
         Assert.Equal("[晴れ]CoA " & s.Name, pc.Subject)
-        Assert.Equal("本文 CoA" & vbLf & "2行目[トイレ]", pc.TextBody.Replace(vbCr, "").TrimEnd())
+        Assert.Equal("本文 CoA" & vbLf & StrDup(38, "あ") & vbLf & "あ" & vbLf & "2行目[トイレ]", pc.TextBody.Replace(vbCr, "").TrimEnd())
         Assert.Equal("iso-2022-jp", pc.Body.ContentType.Charset)
         Dim v = GetType(BitMailPRO9.FBase).Assembly.GetName().Version
         Assert.Equal("Pelvolor BitMailPRO Version" & v.Major & "." & v.Minor & "." & v.Build, pc.Headers("X-Mailer"))
