@@ -881,14 +881,16 @@ Partial Module Module1
                             FBase.InformationLabel.Text = dRow("AName") & "送信中 ---> " &
                                 Str(cntTH) & "/" & Str(sendCnt)
                             ' Progress is measured against the row count of the first query.
-                            ' For example, 37 of 250 gives Int(14.8), which is 14.
+                            ' For example, 37 of 250 gives Int(14.8), which is 14. A row the
+                            ' server refused is tried again and counted again in the next batch,
+                            ' so the value stops at 100.
                             With FBase.ProgressBar1
                                 .Minimum = 0
                                 .Maximum = 100
                                 .Visible = True
                                 .Value = FBase.ProgressBar1.Minimum
                                 ' 現在のValue プロパティ値を設定します。
-                                .Value = Int(cntTH / sendCnt * 100)
+                                .Value = Math.Min(Int(cntTH / sendCnt * 100), 100)
                             End With
 
                             ' メールメッセージ処理

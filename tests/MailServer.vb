@@ -104,7 +104,7 @@ Public Class MailServer
                 o.WriteLine(If(authed, "250 ok", "530 5.7.0 authentication required"))
             ElseIf cmd.StartsWith("RCPT TO") Then
                 rcpt.Add(line.Substring(line.IndexOf(":"c) + 1).Trim().Trim("<"c, ">"c))
-                o.WriteLine("250 ok")
+                o.WriteLine(If(rcpt.Last().StartsWith("refused@"), "550 5.1.1 no such user", "250 ok"))
             ElseIf cmd = "DATA" Then
                 o.WriteLine("354 go ahead")
                 Dim data As New StringBuilder

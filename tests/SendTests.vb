@@ -187,6 +187,18 @@ Public Class SendTests
     End Sub
 
     <Fact>
+    Public Sub ARecipientTheServerRefusesIsTriedAgainInTheNextBatchWhileTheRestGoOut()
+        Dim srv As New MailServer()
+        UiHost.MainWindow()
+        ' 11 members, 10 a batch (the least the form takes); the server refuses the first.
+        Dim s = Setting(srv, ", SendLimit=10, ReconnectInterval=0", {"refused@example.test,R,Co,1"}.Concat(Enumerable.Range(1, 10).Select(Function(i) "m" & i & "@example.test,M,Co,1")).ToArray())
+        Compose(s.Name, s.Name, "本文")
+        Assert.Equal(10, srv.Mails.Count)
+        Assert.Equal({"252", "252"}, Rows("SELECT ErrorCode FROM Log WHERE MailSubject=? AND DatabaseID=1", s.Name))
+        Assert.Equal({"メール送信開始|0", "メール送信終了|0"}, Rows("SELECT ConnectionProcess, ResultCode FROM ConnLog WHERE SettingName=? ORDER BY ID", s.Name))
+    End Sub
+
+    <Fact>
     Public Sub WrongSmtpPasswordGivesTheAuthenticationErrorCode()
         Dim srv As New MailServer()
         UiHost.MainWindow()
