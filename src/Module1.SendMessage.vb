@@ -1629,11 +1629,11 @@ Partial Module Module1
             End If
 
         Catch ex As Exception
-            ' Exceptions are not rethrown. The error is shown in two message boxes and the method
-            ' returns normally. strMailMessage keeps whatever had been appended before the
-            ' failure, or "" if the failure came before the first header.
+            ' The error is shown in two message boxes and then rethrown, so sendMail ends the run
+            ' with 300 instead of sending the part of the message built before the failure.
             MessageBox.Show(ex.ToString)
             MessageBox.Show("送信するメールデータを生成する際にエラーが発生しました。", _AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
     End Sub
 
