@@ -349,24 +349,29 @@ Partial Friend Class FConnectRule
     End Sub
 
     ''' <summary>
-    ''' For the combo boxes, assigning SelectedText replaces only the highlighted part of the edit
-    ''' text, and SelectedIndex is left as it is. The wKey boxes and wString are emptied fully.
+    ''' SelectedIndex is reset and the column boxes' Text is emptied, so neither a selected item nor
+    ''' typed text survives. The wKey boxes and wString are emptied fully.
     ''' </summary>
     Private Sub wTabClear()
-        wCol1.SelectedText = ""
-        wCol2.SelectedText = ""
-        wCol3.SelectedText = ""
-        wCol4.SelectedText = ""
-        wCol5.SelectedText = ""
+        wCol1.SelectedIndex = -1
+        wCol2.SelectedIndex = -1
+        wCol3.SelectedIndex = -1
+        wCol4.SelectedIndex = -1
+        wCol5.SelectedIndex = -1
+        wCol1.Text = ""
+        wCol2.Text = ""
+        wCol3.Text = ""
+        wCol4.Text = ""
+        wCol5.Text = ""
         wKey1.Text = ""
         wKey2.Text = ""
         wKey3.Text = ""
         wKey4.Text = ""
         wKey5.Text = ""
-        wJoin1.SelectedText = ""
-        wJoin2.SelectedText = ""
-        wJoin3.SelectedText = ""
-        wJoin4.SelectedText = ""
+        wJoin1.SelectedIndex = -1
+        wJoin2.SelectedIndex = -1
+        wJoin3.SelectedIndex = -1
+        wJoin4.SelectedIndex = -1
         wString.Text = ""
     End Sub
 
