@@ -37,29 +37,10 @@ Partial Friend Class FConnectRule
                 wJoin4.Enabled = False
                 Label_wString.Enabled = False
                 wString.Enabled = False
-                ' SelectedIndex is reset and then Text is emptied, so neither a selected item nor
-                ' typed text survives. Emptying wCol1 also triggers the row-clearing cascade in
+                ' wTabClear resets SelectedIndex and then empties Text, so neither a selected item
+                ' nor typed text survives. Emptying wCol1 also triggers the row-clearing cascade in
                 ' wCol1_TextChanged.
-                wCol1.SelectedIndex = -1
-                wCol2.SelectedIndex = -1
-                wCol3.SelectedIndex = -1
-                wCol4.SelectedIndex = -1
-                wCol5.SelectedIndex = -1
-                wCol1.Text = ""
-                wCol2.Text = ""
-                wCol3.Text = ""
-                wCol4.Text = ""
-                wCol5.Text = ""
-                wKey1.Text = ""
-                wKey2.Text = ""
-                wKey3.Text = ""
-                wKey4.Text = ""
-                wKey5.Text = ""
-                wJoin1.SelectedIndex = -1
-                wJoin2.SelectedIndex = -1
-                wJoin3.SelectedIndex = -1
-                wJoin4.SelectedIndex = -1
-                wString.Text = ""
+                wTabClear()
             End If
 
         Catch ex As Exception
